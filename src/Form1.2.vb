@@ -80,7 +80,7 @@ Partial Public Class Form1
         RTF1.Width = Me.ClientRectangle.Width - 62
         BMS = False
     End Sub
-    Private Sub Button1_Click(sender As Object, e As EventArgs)
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         SopMenu()
     End Sub
     Private Sub SopMenu() 'Show SOP menu
@@ -152,202 +152,202 @@ Partial Public Class Form1
         lastpt = ""
         LoadKjv(bb)
     End Sub
-    Private Sub Button75_Click(sender As Object, e As EventArgs)
+    Private Sub Button75_Click(sender As Object, e As EventArgs) Handles Button75.Click
         ClickKjv("Gen")
     End Sub
-    Private Sub Button74_Click(sender As Object, e As EventArgs)
+    Private Sub Button74_Click(sender As Object, e As EventArgs) Handles Button74.Click
         ClickKjv("Exo")
     End Sub
-    Private Sub Button73_Click(sender As Object, e As EventArgs)
+    Private Sub Button73_Click(sender As Object, e As EventArgs) Handles Button73.Click
         ClickKjv("Lev")
     End Sub
-    Private Sub Button72_Click(sender As Object, e As EventArgs)
+    Private Sub Button72_Click(sender As Object, e As EventArgs) Handles Button72.Click
         ClickKjv("Num")
     End Sub
-    Private Sub Button71_Click(sender As Object, e As EventArgs)
+    Private Sub Button71_Click(sender As Object, e As EventArgs) Handles Button71.Click
         ClickKjv("Deu")
     End Sub
-    Private Sub Button70_Click(sender As Object, e As EventArgs)
+    Private Sub Button70_Click(sender As Object, e As EventArgs) Handles Button70.Click
         ClickKjv("Jos")
     End Sub
-    Private Sub Button69_Click(sender As Object, e As EventArgs)
+    Private Sub Button69_Click(sender As Object, e As EventArgs) Handles Button69.Click
         ClickKjv("Jdg")
     End Sub
-    Private Sub Button68_Click(sender As Object, e As EventArgs)
+    Private Sub Button68_Click(sender As Object, e As EventArgs) Handles Button68.Click
         ClickKjv("Rth")
     End Sub
-    Private Sub Button14_Click(sender As Object, e As EventArgs)
+    Private Sub Button14_Click(sender As Object, e As EventArgs) Handles Button14.Click
         ClickKjv("1Sa")
     End Sub
-    Private Sub Button15_Click(sender As Object, e As EventArgs)
+    Private Sub Button15_Click(sender As Object, e As EventArgs) Handles Button15.Click
         ClickKjv("2Sa")
     End Sub
-    Private Sub Button16_Click(sender As Object, e As EventArgs)
+    Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
         ClickKjv("1Ki")
     End Sub
-    Private Sub Button17_Click(sender As Object, e As EventArgs)
+    Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
         ClickKjv("2Ki")
     End Sub
-    Private Sub Button18_Click(sender As Object, e As EventArgs)
+    Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click
         ClickKjv("1Ch")
     End Sub
-    Private Sub Button19_Click(sender As Object, e As EventArgs)
+    Private Sub Button19_Click(sender As Object, e As EventArgs) Handles Button19.Click
         ClickKjv("2Ch")
     End Sub
-    Private Sub Button38_Click(sender As Object, e As EventArgs)
+    Private Sub Button38_Click(sender As Object, e As EventArgs) Handles Button38.Click
         ClickKjv("Ezr")
     End Sub
-    Private Sub Button10_Click(sender As Object, e As EventArgs)
+    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
         ClickKjv("Neh")
     End Sub
-    Private Sub Button67_Click(sender As Object, e As EventArgs)
+    Private Sub Button67_Click(sender As Object, e As EventArgs) Handles Button67.Click
         ClickKjv("Est")
     End Sub
-    Private Sub Button11_Click(sender As Object, e As EventArgs)
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
         ClickKjv("Job")
     End Sub
-    Private Sub Button12_Click(sender As Object, e As EventArgs)
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         ClickKjv("Psa")
     End Sub
-    Private Sub Button13_Click(sender As Object, e As EventArgs)
+    Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
         ClickKjv("Pro")
     End Sub
-    Private Sub Button20_Click(sender As Object, e As EventArgs)
+    Private Sub Button20_Click(sender As Object, e As EventArgs) Handles Button20.Click
         ClickKjv("Ecc")
     End Sub
-    Private Sub Button21_Click(sender As Object, e As EventArgs)
+    Private Sub Button21_Click(sender As Object, e As EventArgs) Handles Button21.Click
         ClickKjv("Sos")
     End Sub
-    Private Sub Button22_Click(sender As Object, e As EventArgs)
+    Private Sub Button22_Click(sender As Object, e As EventArgs) Handles Button22.Click
         ClickKjv("Isa")
     End Sub
-    Private Sub Button23_Click(sender As Object, e As EventArgs)
+    Private Sub Button23_Click(sender As Object, e As EventArgs) Handles Button23.Click
         ClickKjv("Jer")
     End Sub
-    Private Sub Button24_Click(sender As Object, e As EventArgs)
+    Private Sub Button24_Click(sender As Object, e As EventArgs) Handles Button24.Click
         ClickKjv("Lam")
     End Sub
-    Private Sub Button25_Click(sender As Object, e As EventArgs)
+    Private Sub Button25_Click(sender As Object, e As EventArgs) Handles Button25.Click
         ClickKjv("Eze")
     End Sub
-    Private Sub Button26_Click(sender As Object, e As EventArgs)
+    Private Sub Button26_Click(sender As Object, e As EventArgs) Handles Button26.Click
         ClickKjv("Dan")
     End Sub
-    Private Sub Button27_Click(sender As Object, e As EventArgs)
+    Private Sub Button27_Click(sender As Object, e As EventArgs) Handles Button27.Click
         ClickKjv("Hos")
     End Sub
-    Private Sub Button29_Click(sender As Object, e As EventArgs)
+    Private Sub Button29_Click(sender As Object, e As EventArgs) Handles Button29.Click
         ClickKjv("Joe")
     End Sub
-    Private Sub Button28_Click(sender As Object, e As EventArgs)
+    Private Sub Button28_Click(sender As Object, e As EventArgs) Handles Button28.Click
         ClickKjv("Amo")
     End Sub
-    Private Sub Button32_Click(sender As Object, e As EventArgs)
+    Private Sub Button32_Click(sender As Object, e As EventArgs) Handles Button32.Click
         ClickKjv("Oba")
     End Sub
-    Private Sub Button33_Click(sender As Object, e As EventArgs)
+    Private Sub Button33_Click(sender As Object, e As EventArgs) Handles Button33.Click
         ClickKjv("Jon")
     End Sub
-    Private Sub Button30_Click(sender As Object, e As EventArgs)
+    Private Sub Button30_Click(sender As Object, e As EventArgs) Handles Button30.Click
         ClickKjv("Mic")
     End Sub
-    Private Sub Button31_Click(sender As Object, e As EventArgs)
+    Private Sub Button31_Click(sender As Object, e As EventArgs) Handles Button31.Click
         ClickKjv("Nah")
     End Sub
-    Private Sub Button34_Click(sender As Object, e As EventArgs)
+    Private Sub Button34_Click(sender As Object, e As EventArgs) Handles Button34.Click
         ClickKjv("Hab")
     End Sub
-    Private Sub Button35_Click(sender As Object, e As EventArgs)
+    Private Sub Button35_Click(sender As Object, e As EventArgs) Handles Button35.Click
         ClickKjv("Zep")
     End Sub
-    Private Sub Button39_Click(sender As Object, e As EventArgs)
+    Private Sub Button39_Click(sender As Object, e As EventArgs) Handles Button39.Click
         ClickKjv("Hag")
     End Sub
-    Private Sub Button36_Click(sender As Object, e As EventArgs)
+    Private Sub Button36_Click(sender As Object, e As EventArgs) Handles Button36.Click
         ClickKjv("Zec")
     End Sub
-    Private Sub Button37_Click(sender As Object, e As EventArgs)
+    Private Sub Button37_Click(sender As Object, e As EventArgs) Handles Button37.Click
         ClickKjv("Mal")
     End Sub
-    Private Sub Button40_Click(sender As Object, e As EventArgs)
+    Private Sub Button40_Click(sender As Object, e As EventArgs) Handles Button40.Click
         ClickKjv("Mat")
     End Sub
-    Private Sub Button41_Click(sender As Object, e As EventArgs)
+    Private Sub Button41_Click(sender As Object, e As EventArgs) Handles Button41.Click
         ClickKjv("Mar")
     End Sub
-    Private Sub Button42_Click(sender As Object, e As EventArgs)
+    Private Sub Button42_Click(sender As Object, e As EventArgs) Handles Button42.Click
         ClickKjv("Luk")
     End Sub
-    Private Sub Button43_Click(sender As Object, e As EventArgs)
+    Private Sub Button43_Click(sender As Object, e As EventArgs) Handles Button43.Click
         ClickKjv("Joh")
     End Sub
-    Private Sub Button44_Click(sender As Object, e As EventArgs)
+    Private Sub Button44_Click(sender As Object, e As EventArgs) Handles Button44.Click
         ClickKjv("Act")
     End Sub
-    Private Sub Button45_Click(sender As Object, e As EventArgs)
+    Private Sub Button45_Click(sender As Object, e As EventArgs) Handles Button45.Click
         ClickKjv("Rom")
     End Sub
-    Private Sub Button46_Click(sender As Object, e As EventArgs)
+    Private Sub Button46_Click(sender As Object, e As EventArgs) Handles Button46.Click
         ClickKjv("1Co")
     End Sub
-    Private Sub Button47_Click(sender As Object, e As EventArgs)
+    Private Sub Button47_Click(sender As Object, e As EventArgs) Handles Button47.Click
         ClickKjv("2Co")
     End Sub
-    Private Sub Button48_Click(sender As Object, e As EventArgs)
+    Private Sub Button48_Click(sender As Object, e As EventArgs) Handles Button48.Click
         ClickKjv("Gal")
     End Sub
-    Private Sub Button49_Click(sender As Object, e As EventArgs)
+    Private Sub Button49_Click(sender As Object, e As EventArgs) Handles Button49.Click
         ClickKjv("Eph")
     End Sub
-    Private Sub Button50_Click(sender As Object, e As EventArgs)
+    Private Sub Button50_Click(sender As Object, e As EventArgs) Handles Button50.Click
         ClickKjv("Php")
     End Sub
-    Private Sub Button51_Click(sender As Object, e As EventArgs)
+    Private Sub Button51_Click(sender As Object, e As EventArgs) Handles Button51.Click
         ClickKjv("Col")
     End Sub
-    Private Sub Button52_Click(sender As Object, e As EventArgs)
+    Private Sub Button52_Click(sender As Object, e As EventArgs) Handles Button52.Click
         ClickKjv("1Th")
     End Sub
-    Private Sub Button53_Click(sender As Object, e As EventArgs)
+    Private Sub Button53_Click(sender As Object, e As EventArgs) Handles Button53.Click
         ClickKjv("2Th")
     End Sub
-    Private Sub Button54_Click(sender As Object, e As EventArgs)
+    Private Sub Button54_Click(sender As Object, e As EventArgs) Handles Button54.Click
         ClickKjv("1Ti")
     End Sub
-    Private Sub Button55_Click(sender As Object, e As EventArgs)
+    Private Sub Button55_Click(sender As Object, e As EventArgs) Handles Button55.Click
         ClickKjv("2Ti")
     End Sub
-    Private Sub Button56_Click(sender As Object, e As EventArgs)
+    Private Sub Button56_Click(sender As Object, e As EventArgs) Handles Button56.Click
         ClickKjv("Tit")
     End Sub
-    Private Sub Button57_Click(sender As Object, e As EventArgs)
+    Private Sub Button57_Click(sender As Object, e As EventArgs) Handles Button57.Click
         ClickKjv("Phm")
     End Sub
-    Private Sub Button58_Click(sender As Object, e As EventArgs)
+    Private Sub Button58_Click(sender As Object, e As EventArgs) Handles Button58.Click
         ClickKjv("Heb")
     End Sub
-    Private Sub Button59_Click(sender As Object, e As EventArgs)
+    Private Sub Button59_Click(sender As Object, e As EventArgs) Handles Button59.Click
         ClickKjv("Jam")
     End Sub
-    Private Sub Button60_Click(sender As Object, e As EventArgs)
+    Private Sub Button60_Click(sender As Object, e As EventArgs) Handles Button60.Click
         ClickKjv("1Pe")
     End Sub
-    Private Sub Button61_Click(sender As Object, e As EventArgs)
+    Private Sub Button61_Click(sender As Object, e As EventArgs) Handles Button61.Click
         ClickKjv("2Pe")
     End Sub
-    Private Sub Button62_Click(sender As Object, e As EventArgs)
+    Private Sub Button62_Click(sender As Object, e As EventArgs) Handles Button62.Click
         ClickKjv("1Jn")
     End Sub
-    Private Sub Button63_Click(sender As Object, e As EventArgs)
+    Private Sub Button63_Click(sender As Object, e As EventArgs) Handles Button63.Click
         ClickKjv("2Jn")
     End Sub
-    Private Sub Button64_Click(sender As Object, e As EventArgs)
+    Private Sub Button64_Click(sender As Object, e As EventArgs) Handles Button64.Click
         ClickKjv("3Jn")
     End Sub
-    Private Sub Button65_Click(sender As Object, e As EventArgs)
+    Private Sub Button65_Click(sender As Object, e As EventArgs) Handles Button65.Click
         ClickKjv("Jud")
     End Sub
-    Private Sub Button66_Click(sender As Object, e As EventArgs)
+    Private Sub Button66_Click(sender As Object, e As EventArgs) Handles Button66.Click
         ClickKjv("Rev")
     End Sub
 
@@ -404,7 +404,7 @@ Partial Public Class Form1
         RTF1.Refresh()
     End Sub
 
-    Private Sub Button76_Click(sender As Object, e As EventArgs)
+    Private Sub Button76_Click(sender As Object, e As EventArgs) Handles Button76.Click
         ' The note is saved before it is hidden, so its text is stored while the note is still
         ' open.
         SaveNote()
@@ -530,26 +530,26 @@ Partial Public Class Form1
         ' LoadSop left in it.
         AllCount = 0
     End Sub
-    Private Sub Button89_Click(sender As Object, e As EventArgs)
+    Private Sub Button89_Click(sender As Object, e As EventArgs) Handles Button89.Click
         Allmode = False
         LoadSop("ST")
         AllCount = 0
     End Sub
-    Private Sub Button88_Click(sender As Object, e As EventArgs)
+    Private Sub Button88_Click(sender As Object, e As EventArgs) Handles Button88.Click
         Allmode = False
         LoadSop("SW")
     End Sub
-    Private Sub Button86_Click(sender As Object, e As EventArgs)
+    Private Sub Button86_Click(sender As Object, e As EventArgs) Handles Button86.Click
         Allmode = False
         LoadSop("YI")
     End Sub
 
-    Private Sub Button87_Click(sender As Object, e As EventArgs)
+    Private Sub Button87_Click(sender As Object, e As EventArgs) Handles Button87.Click
         Allmode = False
         LoadSop("LT")
         AllCount = 0
     End Sub
-    Private Sub Button165_Click_1(sender As Object, e As EventArgs)
+    Private Sub Button165_Click_1(sender As Object, e As EventArgs) Handles Button165.Click
         Allmode = False
         LoadSop("MS")
         AllCount = 0
@@ -575,7 +575,7 @@ Partial Public Class Form1
         Allmode = False
         LoadSop("AY")
     End Sub
-    Private Sub Button78_Click(sender As Object, e As EventArgs)
+    Private Sub Button78_Click(sender As Object, e As EventArgs) Handles Button78.Click
         Allmode = False
         LoadSop("BA")
     End Sub
@@ -747,31 +747,31 @@ Partial Public Class Form1
         Allmode = False
         LoadSop("SS")
     End Sub
-    Private Sub Button79_Click(sender As Object, e As EventArgs)
+    Private Sub Button79_Click(sender As Object, e As EventArgs) Handles Button79.Click
         Allmode = False
         LoadSop("TI")
     End Sub
-    Private Sub Button80_Click(sender As Object, e As EventArgs)
+    Private Sub Button80_Click(sender As Object, e As EventArgs) Handles Button80.Click
         Allmode = False
         LoadSop("TM")
     End Sub
-    Private Sub Button81_Click(sender As Object, e As EventArgs)
+    Private Sub Button81_Click(sender As Object, e As EventArgs) Handles Button81.Click
         Allmode = False
         LoadSop("VI")
     End Sub
-    Private Sub Button84_Click(sender As Object, e As EventArgs)
+    Private Sub Button84_Click(sender As Object, e As EventArgs) Handles Button84.Click
         Allmode = False
         LoadSop("WB")
     End Sub
-    Private Sub Button82_Click(sender As Object, e As EventArgs)
+    Private Sub Button82_Click(sender As Object, e As EventArgs) Handles Button82.Click
         Allmode = False
         LoadSop("WI")
     End Sub
-    Private Sub Button83_Click(sender As Object, e As EventArgs)
+    Private Sub Button83_Click(sender As Object, e As EventArgs) Handles Button83.Click
         Allmode = False
         LoadSop("WM")
     End Sub
-    Private Sub Button85_Click(sender As Object, e As EventArgs)
+    Private Sub Button85_Click(sender As Object, e As EventArgs) Handles Button85.Click
         Allmode = False
         LoadSop("WR")
     End Sub
@@ -878,7 +878,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub LV2_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub LV2_KeyUp(sender As Object, e As KeyEventArgs) Handles LV2.KeyUp
         ' KeyUp comes after LV2 has moved its selection, so ShowHit shows the newly selected hit.
         If e.KeyCode = Keys.Down Then
             ShowHit()
@@ -895,38 +895,38 @@ Partial Public Class Form1
             HITsrch = ""
         End If
     End Sub
-    Private Sub LV2_Click(sender As Object, e As EventArgs)
+    Private Sub LV2_Click(sender As Object, e As EventArgs) Handles LV2.Click
         ' Allmode is cleared only after ShowHit returns, so ShowHit still sees the earlier value.
         ShowHit()
         Allmode = False
     End Sub
 
-    Private Sub LV3_DrawColumnHeader(sender As Object, e As DrawListViewColumnHeaderEventArgs)
+    Private Sub LV3_DrawColumnHeader(sender As Object, e As DrawListViewColumnHeaderEventArgs) Handles LV3.DrawColumnHeader
         ' Only the header is painted here: it is filled first, then the text is drawn on top.
         e.Graphics.FillRectangle(Brushes.LightBlue, e.Bounds)
         e.DrawText()
     End Sub
-    Private Sub LV3_DrawItem(sender As Object, e As DrawListViewItemEventArgs)
+    Private Sub LV3_DrawItem(sender As Object, e As DrawListViewItemEventArgs) Handles LV3.DrawItem
         ' Items keep the standard drawing; only column headers get custom colours.
         e.DrawDefault = True
 
     End Sub
 
-    Private Sub LV2_DrawColumnHeader(sender As Object, e As DrawListViewColumnHeaderEventArgs)
+    Private Sub LV2_DrawColumnHeader(sender As Object, e As DrawListViewColumnHeaderEventArgs) Handles LV2.DrawColumnHeader
         ' LV2's header is Cornsilk, while LV1's and LV3's are LightBlue. Items are drawn the
         ' default way.
         e.Graphics.FillRectangle(Brushes.Cornsilk, e.Bounds)
         e.DrawText()
     End Sub
-    Private Sub LV2_DrawItem(sender As Object, e As DrawListViewItemEventArgs)
+    Private Sub LV2_DrawItem(sender As Object, e As DrawListViewItemEventArgs) Handles LV2.DrawItem
         e.DrawDefault = True
     End Sub
 
-    Private Sub LV1_DrawColumnHeader(sender As Object, e As DrawListViewColumnHeaderEventArgs)
+    Private Sub LV1_DrawColumnHeader(sender As Object, e As DrawListViewColumnHeaderEventArgs) Handles LV1.DrawColumnHeader
         e.Graphics.FillRectangle(Brushes.LightBlue, e.Bounds)
         e.DrawText()
     End Sub
-    Private Sub LV1_DrawItem(sender As Object, e As DrawListViewItemEventArgs)
+    Private Sub LV1_DrawItem(sender As Object, e As DrawListViewItemEventArgs) Handles LV1.DrawItem
         e.DrawDefault = True
     End Sub
 End Class

@@ -8,7 +8,7 @@ Imports Microsoft.VisualBasic.FileIO.FileSystem
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub RTF3_Click(sender As Object, e As EventArgs)
+    Private Sub RTF3_Click(sender As Object, e As EventArgs) Handles RTF3.Click
         Dim str, command As String
         Dim parid As String = ""
         Dim s As String
@@ -180,7 +180,7 @@ Partial Public Class Form1
             End Try
         End If
     End Sub
-    Private Sub RTF3_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub RTF3_DoubleClick(sender As Object, e As EventArgs) Handles RTF3.DoubleClick
         Dim p, i As Integer
         Dim str As String
         Dim ltc As String
@@ -430,7 +430,7 @@ Partial Public Class Form1
             MakeBMList("")
         End If
     End Sub
-    Private Sub Button9_Click(sender As Object, e As EventArgs)
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
         Dim par As String
         Dim pd As Integer
         If Module1.Strongs = True Then Exit Sub
@@ -498,7 +498,7 @@ Partial Public Class Form1
         DoLayout()
     End Sub
 
-    Private Sub RTHistory_click(sender As Object, e As EventArgs)
+    Private Sub RTHistory_click(sender As Object, e As EventArgs) Handles RTHistory.Click
         Dim p, pd As Integer
         Dim str As String
         If RTHistory.Text = "" Then Exit Sub
@@ -539,7 +539,7 @@ Partial Public Class Form1
         Button8.ForeColor = Color.White
         Button8.Visible = True
     End Sub
-    Private Sub Button8_Click(sender As Object, e As EventArgs)
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
         Dim pos, pd As Integer
         pd = 0
         If Button8.BackColor <> Color.HotPink Then Exit Sub

@@ -84,7 +84,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub RTF1_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub RTF1_DoubleClick(sender As Object, e As EventArgs) Handles RTF1.DoubleClick
 
         'user double click text in RTF1 so show highlights
         'read current data for sop file from MPT index file into hndx

@@ -7,7 +7,7 @@ Partial Public Class Form1
     ''' text's start or end. Otherwise the caret position is recorded and the RichTextBox does its
     ''' own scrolling.
     ''' </summary>
-    Private Sub RTF1_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub RTF1_KeyDown(sender As Object, e As KeyEventArgs) Handles RTF1.KeyDown
         Dim para As String = ""
         Dim startpara As String = ""
         Dim newp As Integer

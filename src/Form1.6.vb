@@ -6,7 +6,7 @@ Imports System.Globalization.CultureInfo
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub RTF1_Click(sender As Object, e As EventArgs)
+    Private Sub RTF1_Click(sender As Object, e As EventArgs) Handles RTF1.Click
         Button8.BackColor = SystemColors.ControlLight
         Button8.Refresh()
 
@@ -500,17 +500,17 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub RTF3_LostFocus(sender As Object, e As EventArgs)
+    Private Sub RTF3_LostFocus(sender As Object, e As EventArgs) Handles RTF3.LostFocus
 
         If rtf3changed Then
             rtf3changed = False
         End If
     End Sub
-    Private Sub RTF3_TextChanged(sender As Object, e As EventArgs)
+    Private Sub RTF3_TextChanged(sender As Object, e As EventArgs) Handles RTF3.TextChanged
         rtf3changed = True
     End Sub
 
-    Private Sub RTF3_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub RTF3_KeyUp(sender As Object, e As KeyEventArgs) Handles RTF3.KeyUp
 
         Dim s, t As String
         ' KeyUp runs after the key is applied, so the caret is already past the character just
@@ -689,7 +689,7 @@ Partial Public Class Form1
         LV3.Visible = True
     End Sub
 
-    Private Sub RTF1_GotFocus(sender As Object, e As EventArgs)
+    Private Sub RTF1_GotFocus(sender As Object, e As EventArgs) Handles RTF1.GotFocus
 
         If GroupBox4.Visible Then GroupBox4.Visible = False
 

@@ -18,7 +18,7 @@ Partial Public Class Form1
 
     'Required by the Windows Form Designer
 
-    Private Sub RTF1_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub RTF1_MouseClick(sender As Object, e As MouseEventArgs) Handles RTF1.MouseClick
         TextBox1.Text = ""
     End Sub
 
@@ -183,7 +183,7 @@ Partial Public Class Form1
         LV1.Visible = False
     End Sub
 
-    Private Sub LV1_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub LV1_KeyDown(sender As Object, e As KeyEventArgs) Handles LV1.KeyDown
         If e.KeyCode = Keys.Escape Then
             LV1.Visible = False
             LV1.Clear()
@@ -193,7 +193,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub LV1_ItemSelectionChanged(sender As Object, e As ListViewItemSelectionChangedEventArgs)
+    Private Sub LV1_ItemSelectionChanged(sender As Object, e As ListViewItemSelectionChangedEventArgs) Handles LV1.ItemSelectionChanged
         If StrongNum And (e.IsSelected) Then
             Dim ln As String
             Dim ds As Integer
@@ -221,7 +221,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub LV3_ItemSelectionChanged(sender As Object, e As ListViewItemSelectionChangedEventArgs)
+    Private Sub LV3_ItemSelectionChanged(sender As Object, e As ListViewItemSelectionChangedEventArgs) Handles LV3.ItemSelectionChanged
         If e.IsSelected Then
             Dim ln As String
             Dim ds As Integer
@@ -276,12 +276,12 @@ Partial Public Class Form1
         RTF1.ScrollToCaret()
     End Sub
 
-    Private Sub RTF1_LostFocus(sender As Object, e As EventArgs)
+    Private Sub RTF1_LostFocus(sender As Object, e As EventArgs) Handles RTF1.LostFocus
 
     End Sub
 
 
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
         If CheckBox1.Checked Then
             serifs = True
         Else
@@ -316,16 +316,16 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Button169_Click_1(sender As Object, e As EventArgs)
+    Private Sub Button169_Click_1(sender As Object, e As EventArgs) Handles Button169.Click
         Call AddTag("CF")
     End Sub
 
-    Private Sub Button176_Click(sender As Object, e As EventArgs)
+    Private Sub Button176_Click(sender As Object, e As EventArgs) Handles Button176.Click
         AddTag("PM")
         Call ShowAudioFiles()
     End Sub
 
-    Private Sub Button177_Click(sender As Object, e As EventArgs)
+    Private Sub Button177_Click(sender As Object, e As EventArgs) Handles Button177.Click
 
         AddTag("IMG")
         Call ShowImageFiles()
@@ -376,7 +376,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub LV3_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub LV3_KeyUp(sender As Object, e As KeyEventArgs) Handles LV3.KeyUp
         If e.KeyCode = Keys.Enter Then
             Dim pt As Integer = RTF3.SelectionStart
             If LV3.SelectedItems.Count > 0 Then

@@ -477,11 +477,11 @@ Partial Public Class Form1
             End If
         End If
     End Sub
-    Private Sub TextBox1_Changed(sender As Object, e As EventArgs)
+    Private Sub TextBox1_Changed(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
         fpt = 0
     End Sub
 
-    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             If TextBox1.Text = "" Then
@@ -556,7 +556,7 @@ Partial Public Class Form1
             End If
         End If
     End Sub
-    Private Sub Button3_Click(sender As Object, e As EventArgs)
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Dim off As Integer
         off = RTF1.SelectionStart
         RTF1.SelectionBackColor = Color.Yellow
@@ -566,7 +566,7 @@ Partial Public Class Form1
         RTF1.Focus()
     End Sub
 
-    Private Sub Button5_Click(sender As Object, e As EventArgs)
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         Dim off As Integer
         off = RTF1.SelectionStart
         RTF1.SelectionBackColor = Color.Cyan
@@ -576,7 +576,7 @@ Partial Public Class Form1
         RTF1.Focus()
     End Sub
 
-    Private Sub Button6_Click(sender As Object, e As EventArgs)
+    Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         Dim off As Integer
         off = RTF1.SelectionStart
         RTF1.SelectionBackColor = Color.Chartreuse
@@ -586,7 +586,7 @@ Partial Public Class Form1
         RTF1.Focus()
     End Sub
 
-    Private Sub Button7_Click(sender As Object, e As EventArgs)
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
         Dim off As Integer
         off = RTF1.SelectionStart
         RTF1.SelectionBackColor = Color.LightPink
@@ -596,7 +596,7 @@ Partial Public Class Form1
         RTF1.Focus()
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         If Linear = True Then Exit Sub
         If Form2.Visible = True Then
             Form2.Visible = False
@@ -643,7 +643,7 @@ Partial Public Class Form1
         Label13.Refresh()
     End Sub
 
-    Private Sub Button4_Click(sender As Object, e As EventArgs)
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         ShowBibleMenu()
     End Sub
 End Class
