@@ -1,0 +1,120 @@
+' Runs the tests on one UI thread against the program's own Form1 default instance, which sits
+' in this folder with BibleVB.exe and its data, and prints "N passed, N failed".
+Imports System.Reflection
+
+Module Harness
+    Public ReadOnly Dir As String = Application.StartupPath
+    Public ReadOnly Boxes As New List(Of String)
+    Private ReadOnly cases As New List(Of KeyValuePair(Of String, Action))
+    Private WithEvents Closer As New Timer With {.Interval = 50}
+
+    Public ReadOnly Property F As BibleVB.Form1
+        Get
+            Return BibleVB.My.MyProject.Forms.Form1
+        End Get
+    End Property
+
+    Public Sub Add(name As String, body As Action)
+        cases.Add(New KeyValuePair(Of String, Action)(name, body))
+    End Sub
+
+    ' Message boxes are modal: each one shown is recorded with its text and closed.
+    Private Sub Closer_Tick(sender As Object, e As EventArgs) Handles Closer.Tick
+        For Each f As Form In Application.OpenForms
+            If f.GetType().Name.Contains("MessageBox") Then
+                Dim t As String = f.Text
+                For Each c As Control In f.Controls
+                    t &= "|" & c.Text
+                Next
+                Boxes.Add(t)
+                f.Close()
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Public Sub Check(ok As Boolean, what As String)
+        If Not ok Then Throw New Exception(what)
+    End Sub
+
+    Public Sub Same(expected As Object, actual As Object, what As String)
+        If Not Object.Equals(expected, actual) Then Throw New Exception(what & ": expected <" & expected.ToString & "> got <" & If(actual, "Nothing").ToString & ">")
+    End Sub
+
+    Public Sub Raise(c As Control, method As String, e As EventArgs)
+        Dim m = GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {e.GetType()}, Nothing)
+        If m Is Nothing Then m = GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance)
+        m.Invoke(c, New Object() {e})
+        Application.DoEvents()
+    End Sub
+
+    Public Sub Key(c As Control, k As Keys)
+        Raise(c, "OnKeyDown", New KeyEventArgs(k))
+    End Sub
+
+    Public Sub KeyUp(c As Control, k As Keys)
+        Raise(c, "OnKeyUp", New KeyEventArgs(k))
+    End Sub
+
+    Public Sub Type(c As Control, s As String)
+        For Each ch As Char In s.ToUpper
+            Key(c, CType(AscW(ch), Keys))
+        Next
+    End Sub
+
+    Public Sub Click(c As Control)
+        Raise(c, "OnClick", EventArgs.Empty)
+    End Sub
+
+    ' Enter in the search box, as the program's TextBox1_KeyDown takes it.
+    Public Sub Search(term As String)
+        F.TextBox1.Text = term
+        Key(F.TextBox1, Keys.Enter)
+    End Sub
+
+    Public Function ReadIndex(name As String) As String
+        Return File.ReadAllText(Path.Combine(Dir, "index", name & ".oat"))
+    End Function
+
+    ' Each test starts from the shipped index folder and settings.
+    Private Sub Restore(backup As String)
+        For Each d In New String() {"index", "media"}
+            For Each fl In Directory.GetFiles(Path.Combine(backup, d))
+                File.Copy(fl, Path.Combine(Dir, d, Path.GetFileName(fl)), True)
+            Next
+        Next
+        File.Copy(Path.Combine(backup, "Oats.ini"), Path.Combine(Dir, "Oats.ini"), True)
+    End Sub
+
+    <STAThread>
+    Sub Main()
+        Dim backup = Path.Combine(Path.GetTempPath(), "biblevb-tests")
+        If Directory.Exists(backup) Then Directory.Delete(backup, True)
+        For Each d In New String() {"index", "media"}
+            Directory.CreateDirectory(Path.Combine(backup, d))
+            For Each fl In Directory.GetFiles(Path.Combine(Dir, d))
+                File.Copy(fl, Path.Combine(backup, d, Path.GetFileName(fl)))
+            Next
+        Next
+        File.Copy(Path.Combine(Dir, "Oats.ini"), Path.Combine(backup, "Oats.ini"))
+        Closer.Start()
+        JobTests.Register()
+        Dim passed = 0, failed = 0
+        For Each t In cases
+            Restore(backup)
+            Boxes.Clear()
+            Try
+                t.Value.Invoke()
+                passed += 1
+                Console.WriteLine("PASS " & t.Key)
+            Catch ex As Exception
+                failed += 1
+                Dim inner = If(TypeOf ex Is TargetInvocationException, ex.InnerException, ex)
+                Console.WriteLine("FAIL " & t.Key & ": " & inner.Message)
+                Console.WriteLine(inner.StackTrace)
+            End Try
+        Next
+        Console.WriteLine(passed & " passed, " & failed & " failed")
+        Environment.Exit(If(failed = 0, 0, 1))
+    End Sub
+End Module
