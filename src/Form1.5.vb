@@ -479,7 +479,7 @@ Partial Public Class Form1
                             If Convert.ToInt32(keyseq) <= Chapters(biblebook) Then
                                 searching = False
                                 biblechap = keyseq & ":1|"
-                                RTF1.Find(biblechap)
+                                If RTF1.Find(biblechap) > -1 Then RTF1.Select(RTF1.Find(biblechap), biblechap.Length)
                                 RTF1.ScrollToCaret()
                                 RTF1.Select(RTF1.SelectionStart + RTF1.SelectionLength, 0)
                                 searching = True

@@ -205,17 +205,12 @@ Partial Public Class Form1
             If LV1.SelectedItems.Count > 0 Then
                 LV1.Items(ds).Selected = True
             End If
-            ln = LV1.SelectedItems(0).SubItems.Item(1).ToString
-            ds = InStr(ln, "{")
-            ln = ln.Substring(ds)
-            ln = ln.Substring(0, ln.Length - 1)
+            ln = LV1.SelectedItems(0).SubItems.Item(1).Text
             ln = ln.Replace("(", "")
             srch(0) = ln
-            ln = LV1.SelectedItems(0).SubItems.Item(0).ToString
-            ds = InStr(ln, "{")
-            ln = ln.Substring(ds)
+            ln = LV1.SelectedItems(0).SubItems.Item(0).Text
             If ln.Length > 2 Then
-                ln = ln.Substring(0, ln.Length - 2)
+                ln = ln.Substring(0, ln.Length - 1)
                 Call GetStrongContext(ln)
             End If
         End If
@@ -230,10 +225,7 @@ Partial Public Class Form1
             If LV3.SelectedItems.Count > 0 Then
                 LV3.Items(ds).Selected = True
             End If
-            ln = LV3.SelectedItems(0).SubItems.Item(0).ToString
-            ds = InStr(ln, "{")
-            ln = ln.Substring(ds)
-            ln = ln.Substring(0, ln.Length - 1)
+            ln = LV3.SelectedItems(0).SubItems.Item(0).Text
             imglist = ln
             If PictureBox2.Visible Then
                 PictureBox2.Left = 200
@@ -264,10 +256,7 @@ Partial Public Class Form1
         stx = RTF1.Find(st)
         RTF1.SelectAll()
         RTF1.SelectionBackColor = Color.White
-        st = LV1.SelectedItems(0).SubItems.Item(1).ToString
-        fn = InStr(st, "{")
-        st = st.Substring(fn)
-        st = st.Substring(0, st.Length - 1)
+        st = LV1.SelectedItems(0).SubItems.Item(1).Text
         fn = RTF1.Find(st, stx, RichTextBoxFinds.None)
         If fn > 0 Then RTF1.SelectionStart = fn
         RTF1.SelectionLength = st.Length

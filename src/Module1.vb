@@ -977,12 +977,8 @@ Module Module1
 
         If RHmode Or STmode Then
             If Form1.LV2.Visible Then
-                ' ListViewSubItem.ToString gives "ListViewSubItem: {text}", so the text between
-                ' "{" and the last character is the selected row's id.
-                bookname = Form1.LV2.SelectedItems(0).SubItems(0).ToString()
-                curary = InStr(bookname, "{")
-                bookname = bookname.Substring(curary)
-                bookname = bookname.Substring(0, bookname.Length - 1)
+                ' The selected row's text is its id.
+                bookname = Form1.LV2.SelectedItems(0).SubItems(0).Text
 
                 curary = InStr(bkstr, bookname)
                 endar = InStrRev(bkstr, "]" & vbCr, curary)
@@ -2137,13 +2133,11 @@ Module Module1
 
         If Form1.LV2.Items.Count = 0 Then Exit Sub
         If Form1.LV1.Visible Then
-            itxt = Form1.LV1.SelectedItems(0).SubItems(0).ToString()
+            itxt = Form1.LV1.SelectedItems(0).SubItems(0).Text
         Else
-            itxt = Form1.LV2.SelectedItems(0).SubItems(0).ToString()
+            itxt = Form1.LV2.SelectedItems(0).SubItems(0).Text
         End If
 
-        curary = InStr(itxt, "{")    'Strip item text wrapper
-        itxt = itxt.Substring(curary)
         ' The reference ends at "]", else at "|", else at the first space. When none of them
         ' occurs, nothing is opened.
         curary = InStr(itxt, "]")

@@ -1,6 +1,9 @@
 Module JobTests
     Sub Register()
         Add("J1 start shows the Bible menu with Oats.ini applied", AddressOf StartShowsBibleMenu)
+        Add("J2 a book button opens its book", AddressOf BookButtonOpensBook)
+        Add("J3 keys in the reader", AddressOf KeysMoveInTheReader)
+        Add("J4 search the Bible and open a hit", AddressOf SearchTheBible)
     End Sub
 
     ' The window is opened once, as the program opens it, and every later test uses it.
@@ -17,4 +20,83 @@ Module JobTests
         Same("index", BibleVB.Module1.indexPath, "index folder from Oats.ini")
         Same(2, BibleVB.Module1.History.Count, "history from Oats.ini")
     End Sub
+    ' The first "|" of each verse line is painted white by Highlights, which runs through the
+    ' book's section of index/KJ.oat. Mono draws no background colour in a RichTextBox, so the
+    ' highlight entries themselves cannot be seen here.
+    Function BarIsHidden(verse As String) As Boolean
+        F.RTF1.Select(F.RTF1.Text.IndexOf(verse & "|") + verse.Length, 1)
+        Return F.RTF1.SelectionColor.ToArgb = Color.White.ToArgb
+    End Function
+
+    Sub BookButtonOpensBook()
+        F.Button4.PerformClick()
+        F.Button75.PerformClick()
+        Same("Genesis", F.Label1.Text, "title")
+        Check(F.RTF1.Text.StartsWith("1:1|In the beginning God created"), "first verse with its id")
+        Check(F.RTF1.Text.Contains("3:3|But of the fruit") And Not F.RTF1.Text.Contains("Now these are the names"), "the whole book and no more")
+        Check(BarIsHidden("3:1"), "verse ids painted from index/KJ.oat")
+        Check(Not F.LinkLabel1.Visible, "the book's index section found")
+    End Sub
+
+    Sub KeysMoveInTheReader()
+        F.Button4.PerformClick()
+        F.Button75.PerformClick()
+        Type(F.RTF1, "Joh")
+        Same("John", F.Label1.Text, "book code opens John")
+        Type(F.RTF1, "Gen")
+        Type(F.RTF1, "3")
+        Key(F.RTF1, Keys.Enter)
+        Dim at = F.RTF1.SelectionStart
+        Same("3:1|", F.RTF1.Text.Substring(at - 4, 4), "chapter 3 jump")
+        Type(F.RTF1, "51")
+        Key(F.RTF1, Keys.Enter)
+        Same(at, F.RTF1.SelectionStart, "chapter past Genesis 50 ignored")
+        F.TextBox1.Text = ""
+        Type(F.RTF1, "SOP")
+        Check(F.GroupBox3.Visible And Not F.GroupBox1.Visible, "SOP opens the writings menu")
+        Key(F.RTF1, Keys.Escape)
+        Check(F.GroupBox1.Visible, "Escape switches back to the Bible menu")
+    End Sub
+
+    Function Rows() As String
+        Dim r As New List(Of String)
+        For Each it As ListViewItem In F.LV2.Items
+            r.Add(it.SubItems(0).Text)
+        Next
+        Return String.Join(" ", r)
+    End Function
+
+    Sub SearchTheBible()
+        F.Button4.PerformClick()
+        F.Button75.PerformClick()
+        Search("beginning")
+        Same("Gen 1:1|", Rows(), "search in the open book")
+        F.Button4.PerformClick()
+        Search("beginning")
+        Same("Gen 1:1| Mar 1:1| Joh 1:1| Joh 1:2| 1Jn 1:1|", Rows(), "search of the whole Bible")
+        Check(F.Label13.Text.StartsWith("5 found"), "count shown")
+        F.LV2.Items(0).Selected = False
+        F.LV2.Items(2).Selected = True
+        Click(F.LV2)
+        Check(F.Label1.Text.EndsWith("John"), "the hit's book opened")
+        Same("beginning", F.RTF1.SelectedText, "term marked")
+        Same(Color.Plum, F.RTF1.SelectionBackColor, "in plum")
+        F.LV2.Items(2).Selected = False
+        F.LV2.Items(4).Selected = True
+        KeyUp(F.LV2, Keys.Down)
+        Check(F.Label1.Text.EndsWith("1John"), "Down opens the next hit")
+        F.Button146.PerformClick()
+        Check(Not F.LV2.Visible, "Button146 hides the list")
+        F.Button146.PerformClick()
+        Check(F.LV2.Visible, "and shows it again")
+        KeyUp(F.LV2, Keys.Escape)
+        Check(Not F.LV2.Visible And F.TextBox1.Text = "", "Escape closes the list and clears the search")
+        F.Button4.PerformClick()
+        Search("God,light")
+        Same("Gen 1:3| Gen 1:4| Gen 1:5|", Rows(), "two words in one verse")
+        F.Button4.PerformClick()
+        Search("zebedee")
+        Check(F.LV2.Items.Count = 0 And Not F.LV2.Visible, "no hit lists nothing")
+    End Sub
+
 End Module
