@@ -943,14 +943,14 @@ Module Module1
                 ' the selected id.
                 curary = InStr(LTtext, curpar)
                 endar = InStrRev(LTtext, "]" & vbCr, curary) 'find start of paragraph
-                bkstr = LTtext.Substring(endar, 2000000)
+                bkstr = LTtext.Substring(endar, Math.Min(2000000, LTtext.Length - endar))
                 lmf = endar
                 endar = InStrRev(LTtext, "]" & vbCr, -1)  'find end
                 lmt = lmf + endar
             Else
-                ' When opened directly, only the first 2,000,000 characters are used, cut back to
-                ' the last paragraph end inside them.
-                bkstr = LTtext.Substring(0, 2000000)
+                ' When opened directly, only the first 2,000,000 characters (or the whole text when
+                ' shorter) are used, cut back to the last paragraph end inside them.
+                bkstr = LTtext.Substring(0, Math.Min(2000000, LTtext.Length))
                 lmf = 0
                 endar = InStrRev(bkstr, "]" & vbCr, -1)
                 bkstr = bkstr.Substring(0, endar)
@@ -962,12 +962,12 @@ Module Module1
             If Form1.LV2.Visible Then
                 curary = InStr(MStext, curpar)
                 endar = InStrRev(MStext, "]" & vbCr, curary)
-                bkstr = MStext.Substring(endar, 2000000)
+                bkstr = MStext.Substring(endar, Math.Min(2000000, MStext.Length - endar))
                 lmf = endar
                 endar = InStrRev(MStext, "]" & vbCr, bkstr.Length)
                 lmt = lmf + endar
             Else
-                bkstr = MStext.Substring(0, 2000000)
+                bkstr = MStext.Substring(0, Math.Min(2000000, MStext.Length))
                 lmf = 0
                 endar = InStrRev(bkstr, "]" & vbCr, bkstr.Length)
                 bkstr = bkstr.Substring(0, endar)
@@ -983,10 +983,10 @@ Module Module1
                 curary = InStr(bkstr, bookname)
                 endar = InStrRev(bkstr, "]" & vbCr, curary)
                 lmt = InStrRev(bkstr, "]" & vbCr, bkstr.Length)
-                ' A chunk is at most 2,000,000 characters, or the whole periodical text when
-                ' shorter.
-                If bkstr.Length < 2000000 Then
-                    curary = bkstr.Length
+                ' A chunk is at most 2,000,000 characters, or what remains of the periodical text
+                ' when shorter.
+                If bkstr.Length - endar < 2000000 Then
+                    curary = bkstr.Length - endar
                 Else
                     curary = 2000000
                 End If
@@ -994,7 +994,7 @@ Module Module1
                 lmf = endar
                 lmt = lmf + lmt
             Else
-                bkstr = bkstr.Substring(0, 2000000)
+                bkstr = bkstr.Substring(0, Math.Min(2000000, bkstr.Length))
                 lmf = 0
                 endar = InStrRev(bkstr, "]" & vbCr, bkstr.Length)
                 bkstr = bkstr.Substring(0, endar)

@@ -1,9 +1,14 @@
+Imports System.Linq
+
 Module JobTests
     Sub Register()
         Add("J1 start shows the Bible menu with Oats.ini applied", AddressOf StartShowsBibleMenu)
         Add("J2 a book button opens its book", AddressOf BookButtonOpensBook)
         Add("J3 keys in the reader", AddressOf KeysMoveInTheReader)
         Add("J4 search the Bible and open a hit", AddressOf SearchTheBible)
+        Add("J5 open writings titles and volumes", AddressOf OpenTitles)
+        Add("J6 search the writings and open hits", AddressOf SearchTheWritings)
+        Add("J7 read a collection by pages", AddressOf PageThroughLetters)
     End Sub
 
     ' The window is opened once, as the program opens it, and every later test uses it.
@@ -99,4 +104,78 @@ Module JobTests
         Check(F.LV2.Items.Count = 0 And Not F.LV2.Visible, "no hit lists nothing")
     End Sub
 
+    Sub OpenTitles()
+        F.Button1.PerformClick()
+        Check(F.GroupBox3.Visible, "SOP shows the titles")
+        F.Button164.PerformClick()
+        Same("Acts of the Apostles 1911", F.Label1.Text, "title")
+        Check(F.RTF1.Text.Contains("quiet work of every day. [AA1.1]") And Not F.RTF1.Text.Contains("[AM1.1]"), "the title's paragraphs and no more")
+        F.Button1.PerformClick()
+        F.Button147.PerformClick()
+        Check(F.RTF1.Text.Contains("[1T1.2]") And Not F.RTF1.Text.Contains("[2T"), "TC opens volume 1T")
+        Key(F.RTF1, Keys.D3)
+        Same("Testimonies to the Church Vol. 3 1872-1875", F.Label1.Text, "digit picks volume 3")
+        Check(F.RTF1.Text.Contains("[3T1.1]") And Not F.RTF1.Text.Contains("[1T1.1]"), "volume 3 shown")
+        F.Button1.PerformClick()
+        F.Button145.PerformClick()
+        Key(F.RTF1, Keys.D2)
+        Check(F.RTF1.Text.Contains("[2SP1.1]") And Not F.RTF1.Text.Contains("[1SP"), "digit picks SP volume 2")
+        F.TextBox1.Text = ""
+        Type(F.RTF1, "GC")
+        Same("Great Controversy between Christ and Satan 1888", F.Label1.Text, "typed title code")
+    End Sub
+
+    Sub Pick(n As Integer)
+        For Each it As ListViewItem In F.LV2.SelectedItems
+            it.Selected = False
+        Next
+        F.LV2.Items(n).Selected = True
+        Click(F.LV2)
+    End Sub
+
+    Function Caret(width As Integer) As String
+        Return F.RTF1.Text.Substring(F.RTF1.SelectionStart, width)
+    End Function
+
+    Sub SearchTheWritings()
+        F.Button1.PerformClick()
+        Search("grace")
+        Same(99, F.LV2.Items.Count, "one row for each title's paragraph")
+        Same("GC1.1]", F.LV2.Items(7).Text, "rows carry paragraph ids")
+        Pick(7)
+        Same("Great Controversy between Christ and Satan 1888", F.Label1.Text, "hit opens its title")
+        Same("grace", F.RTF1.SelectedText, "term marked")
+        F.Button1.PerformClick()
+        F.Button175.PerformClick()
+        Check(F.Button175.BackColor = Color.LightPink, "all collections on")
+        Search("grace")
+        Same("Lt1-1846.1] Lt2-1847.2] Ms1-1850.1]", String.Join(" ", Rows().Split(" "c).Take(3)), "letters and manuscripts first")
+        Check(Rows().EndsWith("YI1.1] RH1880-01-01.1] RH1881-02-01.2] ST1890-01-01.1] ST1891-02-01.2]"), "then titles, Review and Signs")
+        Pick(1)
+        Check(BibleVB.Module1.LTmode, "the hit opens Letters")
+        Same("grace of God is shown in the quiet work of every day. [Lt2-1847.2]", Caret(66), "at the hit's paragraph")
+        F.Button1.PerformClick()
+        F.Button175.PerformClick()
+        F.Button164.PerformClick()
+        Search("hope")
+        Same("AA1.3]", Rows(), "an open title searches itself")
+    End Sub
+
+    Sub PageThroughLetters()
+        F.Button1.PerformClick()
+        F.Button87.PerformClick()
+        Same("Letters Unpublished 1846-1915", F.Label1.Text, "Letters opened")
+        Check(F.RTF1.Text.StartsWith("LT The grace") And F.RTF1.Text.EndsWith("[Lt3-1848.2]"), "first block")
+        F.RTF1.Select(10, 0)
+        Key(F.RTF1, Keys.PageDown)
+        Same("Letters Unpublished 1846-1915", F.Label1.Text, "one press only scrolls")
+        Key(F.RTF1, Keys.PageDown)
+        Same("Lt3-1848.2]", F.Label1.Text, "the next block starts after the last id shown")
+        Key(F.RTF1, Keys.PageUp)
+        Check(F.RTF1.Text.Contains("[Lt1-1846.1]") And F.RTF1.Text.EndsWith("[Lt3-1848.2]"), "the previous block again")
+        F.RTF1.Select(0, 0)
+        Key(F.RTF1, Keys.PageUp)
+        Key(F.RTF1, Keys.PageUp)
+        Same("Letters 1847 to 1915", F.Label1.Text, "at the start PageUp shows the title")
+    End Sub
 End Module
