@@ -248,7 +248,7 @@ Partial Public Class Form1
             ' Builds a space-separated list of the startup folder's subfolder names, leaving out
             ' the names tested below.
             For i As Integer = 0 To UBound(a)
-                pos = InStrRev(a(i), "\")
+                pos = InStrRev(a(i), IO.Path.DirectorySeparatorChar)
                 ts = a(i).Substring(pos)
                 If ts = "image" Or ts = "index " Or ts = "app.publish" Then
                 Else

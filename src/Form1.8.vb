@@ -276,7 +276,7 @@ Partial Public Class Form1
         Else
             serifs = False
         End If
-        SetRtfFont(TextBox4.Text, 1)
+        SetRtfFont(TextBox3.Text, 1)
         SetRtfFont(TextBox4.Text, 2)
     End Sub
 

@@ -285,7 +285,7 @@ Partial Public Class Form1
         ComboBox1.Items.Clear()
         Dim dts() As String = IO.Directory.GetDirectories(Application.StartupPath)
         For m As Integer = 0 To UBound(dts)
-            pos = InStrRev(dts(m), "\")
+            pos = InStrRev(dts(m), IO.Path.DirectorySeparatorChar)
             Adir = dts(m).Substring(pos)
             Bdir = Adir
             If Bdir = "image" Or Bdir = "app.publish" Or Bdir = "index" Or Bdir = "media" Then Continue For

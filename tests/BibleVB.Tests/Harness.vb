@@ -84,6 +84,10 @@ Module Harness
             Next
         Next
         File.Copy(Path.Combine(backup, "Oats.ini"), Path.Combine(Dir, "Oats.ini"), True)
+        For Each d In Directory.GetDirectories(Dir)
+            If Not {"index", "media", "image", "Test"}.Contains(Path.GetFileName(d)) Then Directory.Delete(d, True)
+        Next
+        BibleVB.Module1.indexPath = "index"
     End Sub
 
     <STAThread>
@@ -97,6 +101,8 @@ Module Harness
             Next
         Next
         File.Copy(Path.Combine(Dir, "Oats.ini"), Path.Combine(backup, "Oats.ini"))
+        ' The README's start runs the program from its own folder.
+        Environment.CurrentDirectory = Dir
         Closer.Start()
         JobTests.Register()
         Dim passed = 0, failed = 0

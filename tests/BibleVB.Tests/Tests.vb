@@ -9,6 +9,9 @@ Module JobTests
         Add("J5 open writings titles and volumes", AddressOf OpenTitles)
         Add("J6 search the writings and open hits", AddressOf SearchTheWritings)
         Add("J7 read a collection by pages", AddressOf PageThroughLetters)
+        Add("J16 setup panel: fonts, serifs, index folders", AddressOf SetupPanel)
+        Add("J17 help window", AddressOf HelpWindow)
+        Add("J18 settings kept over a restart", AddressOf SettingsKept)
     End Sub
 
     ' The window is opened once, as the program opens it, and every later test uses it.
@@ -177,5 +180,74 @@ Module JobTests
         Key(F.RTF1, Keys.PageUp)
         Key(F.RTF1, Keys.PageUp)
         Same("Letters 1847 to 1915", F.Label1.Text, "at the start PageUp shows the title")
+    End Sub
+    Sub SetupPanel()
+        F.Button4.PerformClick()
+        F.Button75.PerformClick()
+        F.Button166.PerformClick()
+        Check(F.GroupBox4.Visible, "SETUP opens the panel")
+        F.TextBox3.Text = "18"
+        Key(F.TextBox3, Keys.Enter)
+        Same(18.0F, F.RTF1.Font.Size, "reader font size")
+        Check(BibleVB.Module1.Header.Contains("\fs36 "), "RTF header size")
+        F.TextBox3.Text = "30"
+        Key(F.TextBox3, Keys.Enter)
+        Same(20.0F, F.RTF1.Font.Size, "reader font held at 20")
+        F.TextBox4.Text = "14"
+        Key(F.TextBox4, Keys.Enter)
+        Check(F.LV2.Font.Size = 14.0F And F.RTF3.Font.Size = 14.0F, "list and pane fonts")
+        F.TextBox3.Text = "16"
+        F.CheckBox1.Checked = True
+        Check(BibleVB.Module1.serifs And F.RTF1.Font.FontFamily.Name = New Font("Georgia", 16).FontFamily.Name, "serif font chosen")
+        Same(16.0F, F.RTF1.Font.Size, "the reader keeps its own size")
+        F.CheckBox1.Checked = False
+        Check(F.ComboBox1.Items.Contains("Test") And Not F.ComboBox1.Items.Contains("index") And Not F.ComboBox1.Items.Contains("image"), "index folders listed by name")
+        F.ComboBox1.SelectedItem = "Test"
+        Same("Test", BibleVB.Module1.indexPath, "chosen folder is the index folder")
+        Check(F.LinkLabel1.Visible And F.LinkLabel1.Text = "Index2", "its KJ.oat (older form) read for the highlights")
+        F.Button166.PerformClick()
+        F.ComboBox1.Text = "Study"
+        Key(F.ComboBox1, Keys.Enter)
+        Same(280, F.GroupBox4.Height, "an unknown name widens the panel")
+        F.Button171.PerformClick()
+        Check(File.Exists(Path.Combine(Dir, "Study", "KJ.oat")), "copy of index made")
+        Check(F.ComboBox1.Items.Contains("Study"), "and listed")
+        F.ComboBox1.Text = "Notes"
+        F.Button172.PerformClick()
+        Check(Directory.Exists(Path.Combine(Dir, "Notes")) And Not Directory.Exists(Path.Combine(Dir, "Study")), "current index folder renamed")
+        Key(F.ComboBox1, Keys.Escape)
+        Check(Not F.GroupBox4.Visible, "Escape closes the panel")
+    End Sub
+
+    Sub HelpWindow()
+        F.Button4.PerformClick()
+        F.Button2.PerformClick()
+        Check(BibleVB.My.MyProject.Forms.Form2.Visible, "help shown")
+        Check(BibleVB.My.MyProject.Forms.Form2.Controls(0).Text.Contains("Strong's numbers"), "help text from Help.oat")
+        F.Button2.PerformClick()
+        Check(Not BibleVB.My.MyProject.Forms.Form2.Visible, "and hidden")
+    End Sub
+
+    ' Closing writes Oats.ini; the next start of the window reads it back.
+    Sub SettingsKept()
+        F.Button4.PerformClick()
+        F.Width = 1000
+        F.ComboBox1.Text = "index"
+        F.TextBox3.Text = "14"
+        F.TextBox4.Text = "11"
+        F.CheckBox1.Checked = True
+        F.Close()
+        Dim ini = File.ReadAllLines(Path.Combine(Dir, "Oats.ini"))
+        Same("1000", ini(2), "width")
+        Same("14|11|index|Serifs", String.Join("|", ini, 4, 4), "fonts, index folder and font choice")
+        Check(ini(8).EndsWith("Gen1:1") And ini(9).EndsWith("Joh3:16"), "history")
+        BibleVB.Module1.History.Clear()
+        F.Show()
+        Application.DoEvents()
+        Same(1000, F.Width, "width read back")
+        Same(14.0F, F.RTF1.Font.Size, "reader size read back")
+        Same(11.0F, F.LV2.Font.Size, "list size read back")
+        Check(F.CheckBox1.Checked And BibleVB.Module1.serifs, "serifs read back")
+        F.CheckBox1.Checked = False
     End Sub
 End Module
