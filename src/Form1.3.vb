@@ -46,7 +46,7 @@ Partial Public Class Form1
             If s2 > s1 Then s1 = s2
             s2 = InStr(RTF3.SelectionStart + 1, str, " ", CompareMethod.Binary) - 1
             pe = InStr(RTF3.SelectionStart + 1, str, vbLf, CompareMethod.Binary) - 1
-            If pe < s2 Then s2 = pe
+            If pe > 0 And (pe < s2 Or s2 < 1) Then s2 = pe
             If s2 < 1 Then s2 = str.Length
             ' Substring throws on any token shorter than the prefix being tested. The catch below
             ' turns that into a silent no-op, so clicks on ordinary words do nothing.

@@ -645,7 +645,7 @@ Partial Public Class Form1
         Dim s As String
         ' The path uses "/", so the last "/" marks where the file name begins. The list shows
         ' names only.
-        x = IO.Directory.GetFiles(Application.StartupPath & "/Image/")
+        x = IO.Directory.GetFiles(Application.StartupPath & "/image/")
         For Each s In x
             y = s.ToString
             i = InStrRev(y, "/")
@@ -677,7 +677,7 @@ Partial Public Class Form1
         Dim s As String
 
 
-        x = IO.Directory.GetFiles(Application.StartupPath & "/Media/")
+        x = IO.Directory.GetFiles(Application.StartupPath & "/media/")
 
         For Each s In x
             y = s.ToString

@@ -233,7 +233,7 @@ Partial Public Class Form1
                 PictureBox2.Width = RTF1.Width - 200
                 PictureBox2.Height = RTF1.Height
                 PictureBox2.SizeMode = PictureBoxSizeMode.Zoom
-                PictureBox2.Image = Image.FromFile(Application.StartupPath & "/Image/" & ln)
+                PictureBox2.Image = Image.FromFile(Application.StartupPath & "/image/" & ln)
             End If
         End If
     End Sub

@@ -2545,7 +2545,7 @@ Module Module1
 
             ' "3:16|" becomes "Gen3:16]", the id form used in the index.
             curpar = biblebook & curpar.Replace("|", "]")
-            id = "kj"
+            id = "KJ"
             ' Offsets are stored relative to the line start. SoP offsets carry +1, matching
             ' UpdateIndex.
             startpos = startpos - fpt

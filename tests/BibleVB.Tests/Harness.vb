@@ -5,6 +5,7 @@ Imports System.Reflection
 Module Harness
     Public ReadOnly Dir As String = Application.StartupPath
     Public ReadOnly Boxes As New List(Of String)
+    Public ReadOnly BoxPlaces As New List(Of Rectangle)
     Private ReadOnly cases As New List(Of KeyValuePair(Of String, Action))
     Private WithEvents Closer As New Timer With {.Interval = 50}
 
@@ -18,17 +19,24 @@ Module Harness
         cases.Add(New KeyValuePair(Of String, Action)(name, body))
     End Sub
 
-    ' Message boxes are modal: each one shown is recorded with its text and closed.
+    ' Message boxes are modal: each one shown is recorded with its text and place, and closed
+    ' at the next tick, so that the program has had a moment to place it.
+    Private seen As Form
     Private Sub Closer_Tick(sender As Object, e As EventArgs) Handles Closer.Tick
         For Each f As Form In Application.OpenForms
             If f.GetType().Name.Contains("MessageBox") Then
+                If f IsNot seen Then
+                    seen = f
+                    Exit Sub
+                End If
                 Dim t As String = f.Text
                 For Each c As Control In f.Controls
                     t &= "|" & c.Text
                 Next
                 Boxes.Add(t)
+                BoxPlaces.Add(f.Bounds)
                 f.Close()
-                Exit For
+                Exit Sub
             End If
         Next
     End Sub
@@ -66,15 +74,25 @@ Module Harness
         Raise(c, "OnClick", EventArgs.Empty)
     End Sub
 
+    ' A click (or double-click) with the caret just inside the given text of a text box.
+    Public Sub ClickAt(r As TextBoxBase, text As String, Optional method As String = "OnClick")
+        r.Select(r.Text.IndexOf(text) + 1, 0)
+        Raise(r, method, EventArgs.Empty)
+    End Sub
+
+    ' The line of index/<name>.oat that starts with the id.
+    Public Function IndexLine(name As String, id As String) As String
+        For Each l In File.ReadAllLines(Path.Combine(Dir, "index", name & ".oat"))
+            If l.StartsWith(id) Then Return l
+        Next
+        Return Nothing
+    End Function
+
     ' Enter in the search box, as the program's TextBox1_KeyDown takes it.
     Public Sub Search(term As String)
         F.TextBox1.Text = term
         Key(F.TextBox1, Keys.Enter)
     End Sub
-
-    Public Function ReadIndex(name As String) As String
-        Return File.ReadAllText(Path.Combine(Dir, "index", name & ".oat"))
-    End Function
 
     ' Each test starts from the shipped index folder and settings.
     Private Sub Restore(backup As String)
@@ -109,6 +127,7 @@ Module Harness
         For Each t In cases
             Restore(backup)
             Boxes.Clear()
+            BoxPlaces.Clear()
             Try
                 t.Value.Invoke()
                 passed += 1
