@@ -236,10 +236,8 @@ Partial Public Class Form1
 
                     ndxpath = Application.StartupPath & "\" & indexPath & "\KJIL.oat"
 
-                    ' Interlinear notes are kept per chapter. The verse is cut at ":", so
-                    ' "Gen1:3]" becomes "Gen1]".
-                    st = InStr(n, ":")
-                    n = n.Substring(0, st - 1) & "]"
+                    ' Interlinear notes are kept per chapter, under the chapter shown, e.g. "Gen1]".
+                    n = biblebook & biblechap & "]"
                 Else
 
                     ndxpath = Application.StartupPath & "\" & indexPath & "\KJ.oat"

@@ -2397,7 +2397,7 @@ Module Module1
     End Sub
 
     ''' <summary>
-    ''' Shows the note stored for "book chapter:" in KJIL.oat under the interlinear page. Only text
+    ''' Shows the note stored for "bookchapter]" in KJIL.oat under the interlinear page. Only text
     ''' starting with "NT;" and longer than six characters counts; a missing entry returns the key
     ''' itself, so no note shows.
     ''' </summary>
@@ -2408,7 +2408,7 @@ Module Module1
 
         ndxpath = System.Windows.Forms.Application.StartupPath & "\" & indexPath & "\KJIL.oat"
 
-        bid = biblebook & " " & biblechap & ":"
+        bid = biblebook & biblechap & "]"
         segndx = GetIndexString(bid)
 
         Form1.RTF3.Clear()

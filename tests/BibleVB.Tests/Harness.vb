@@ -64,7 +64,10 @@ Module Harness
         Raise(c, "OnKeyUp", New KeyEventArgs(k))
     End Sub
 
+    ' Keys typed into the reader after a click in it, which empties the search box
+    ' (RTF1_MouseClick).
     Public Sub Type(c As Control, s As String)
+        F.TextBox1.Text = ""
         For Each ch As Char In s.ToUpper
             Key(c, CType(AscW(ch), Keys))
         Next

@@ -15,6 +15,8 @@ Module JobTests
         Add("J11 links in notes", AddressOf NoteLinks)
         Add("J12 bookmarks", AddressOf Bookmarks)
         Add("J13 history", AddressOf HistoryList)
+        Add("J14 Strong's concordance", AddressOf StrongsConcordance)
+        Add("J15 interlinear view", AddressOf InterlinearView)
         Add("J16 setup panel: fonts, serifs, index folders", AddressOf SetupPanel)
         Add("J17 help window", AddressOf HelpWindow)
         Add("J18 settings kept over a restart", AddressOf SettingsKept)
@@ -65,7 +67,6 @@ Module JobTests
         Type(F.RTF1, "51")
         Key(F.RTF1, Keys.Enter)
         Same(at, F.RTF1.SelectionStart, "chapter past Genesis 50 ignored")
-        F.TextBox1.Text = ""
         Type(F.RTF1, "SOP")
         Check(F.GroupBox3.Visible And Not F.GroupBox1.Visible, "SOP opens the writings menu")
         Key(F.RTF1, Keys.Escape)
@@ -129,7 +130,6 @@ Module JobTests
         F.Button145.PerformClick()
         Key(F.RTF1, Keys.D2)
         Check(F.RTF1.Text.Contains("[2SP1.1]") And Not F.RTF1.Text.Contains("[1SP"), "digit picks SP volume 2")
-        F.TextBox1.Text = ""
         Type(F.RTF1, "GC")
         Same("Great Controversy between Christ and Satan 1888", F.Label1.Text, "typed title code")
     End Sub
@@ -408,6 +408,77 @@ Module JobTests
         Same("3:16|", F.RTF1.Text.Substring(F.RTF1.SelectionStart, 5), "at the verse")
         F.Button8.PerformClick()
         Check(Not F.RTHistory.Text.Contains("Joh3:16") And BibleVB.Module1.History.Count = 2, "DELETE removes it")
-        F.Button9.PerformClick()
+        Key(F.RTF1, Keys.Escape)
+        Check(Not F.RTHistory.Visible, "Escape closes the history")
+    End Sub
+    Sub StrongsConcordance()
+        OpenGenesis()
+        F.Button173.PerformClick()
+        Check(F.Button173.BackColor = Color.Gold, "Strong's on")
+        Check(F.RTF1.Text.StartsWith("1:1|In the beginning(7225-8)God(430)created(1254)"), "the book from kjs.oat with its numbers")
+        ClickAt(F.RTF1, "430)")
+        Check(F.RTF6.Visible And F.RTF6.Text.StartsWith("H430 'elohiym (el-o-heem'): God"), "the lexicon entry from StrongH.oat")
+        Check(F.RTF6.Text.Contains("Alef"), "with the alphabet key")
+        F.RTF6.Select(0, 7)
+        Same(Color.Red.ToArgb, F.RTF6.SelectionColor.ToArgb, "header in red")
+        ClickAt(F.RTF1, "7225-8")
+        Check(F.RTF6.Text.StartsWith("H7225 re'shiyth") And F.RTF6.Text.Contains("H8 'obed"), "a compound shows both entries")
+        ClickAt(F.RTF1, "430)")
+        ClickAt(F.RTF6, "H430")
+        Check(F.LV1.Visible, "LV1 lists the verses using the number")
+        Same(14, F.LV1.Items.Count, "every verse with H430")
+        Same("Gen 1:2|of God", F.LV1.Items(1).Text & F.LV1.Items(1).SubItems(1).Text, "with its English word")
+        Check(F.Label1.Text.StartsWith("Strongs Number Search  H430 'elohiym") And F.RTF1.Text.StartsWith("Gen 1:1|In the beginning God"), "first verse shown")
+        F.LV1.Items(0).Selected = False
+        F.LV1.Items(3).Selected = True
+        Same("Gen 1:4|", F.RTF1.Text.Substring(F.RTF1.SelectionStart, 8), "a selected row shows its verse")
+        Key(F.RTF1, Keys.Escape)
+        Check(Not F.LV1.Visible, "Escape closes LV1")
+        OpenGenesis()
+        F.Button173.PerformClick()
+        Search("H430")
+        Check(F.RTF6.Visible And F.RTF6.Text.StartsWith("430 'elohiym"), "search by number")
+        Search("light")
+        Check(F.RTF6.Text.TrimStart.StartsWith("light: bright, clear"), "search by the word at the start of an entry line")
+        Type(F.RTF1, "Joh")
+        Search("G26")
+        Check(F.RTF6.Text.StartsWith("26 agape"), "Greek numbers in New Testament books")
+        F.Button173.PerformClick()
+        Check(Not BibleVB.Module1.Strongs And F.RTF1.Text.StartsWith("1:1|In the beginning was the Word,"), "Strong's off")
+    End Sub
+
+    Function QuickLinear() As String
+        Return File.ReadAllText(Path.Combine(Dir, "QuickLinear.txt"))
+    End Function
+
+    ' Mono's WebBrowser has no engine: the page set as DocumentText is checked in its copy,
+    ' QuickLinear.txt.
+    Sub InterlinearView()
+        OpenGenesis()
+        F.Button168.PerformClick()
+        Same("Interlinear Hebrew-English Text for Gen 1", F.Label1.Text, "chapter named")
+        Check(F.Web.Visible And F.Button168.BackColor = Color.Gold And F.Button170.Text = "HEBREW", "page shown")
+        Dim q = QuickLinear()
+        Check(q.Contains("onclick='strn(""7225"")'>7225 </a><br><b><font style='color:blue'>1:1 </font> בְּרֵאשִׁית</b><br>be-re-shit<br>In&nbsp;the&nbsp;beginning"), "Hebrew layout of the words")
+        Same("NT;Creation chapter note", F.RTF3.Text, "the chapter's note under the page")
+        ' A longer edit of an existing note reads the page's scroll offset, which Mono cannot.
+        F.RTF3.Text = "Light"
+        F.Button76.PerformClick()
+        Same("Gen1]NT;Light", IndexLine("KJIL", "Gen1]"), "the note saved on the chapter's line")
+        F.Button170.PerformClick()
+        Check(QuickLinear().Contains("<div dir='rtl'><span>&nbsp;<b><font style='color:blue'>1:1 </font> בְּרֵאשִׁית</span>"), "script-only layout")
+        F.Button170.PerformClick()
+        Check(QuickLinear().Contains("be-re-shit"), "and back")
+        F.Button168.PerformClick()
+        Check(Not F.Web.Visible And F.RTF1.Visible, "Button168 returns to the text")
+        Type(F.RTF1, "Joh")
+        F.Button168.PerformClick()
+        Same("Interlinear Greek-English Text For Joh 1", F.Label1.Text, "New Testament chapter")
+        Check(QuickLinear().Contains("<b><font style='color:blue'>1:1</font></b>") And QuickLinear().Contains("onclick='strn(""G3056"")'>G3056</a><br>λόγος<br>logos<br>Word"), "Greek layout")
+        F.Button77.PerformClick()
+        Check(BibleVB.Module1.grammar And F.Button77.BackColor = Color.Yellow, "grammar page")
+        F.Button77.PerformClick()
+        Check(Not BibleVB.Module1.grammar, "and back to the chapter")
+        F.Button168.PerformClick()
     End Sub
 End Module
