@@ -385,7 +385,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         Dim st As String
         Dim ts As String
         Dim n As Integer
@@ -591,7 +591,7 @@ Partial Public Class Form1
             End If
         ElseIf LinkLabel1.Text = "Install" Then
             Dim P As New Process
-            P.Start(Application.StartupPath & "\Update.exe", "")
+            P.Start(IO.Path.Combine(Application.StartupPath, "Update.exe"), "")
             Me.Close()
         End If
     End Sub

@@ -212,7 +212,7 @@ Partial Public Class Form1
         RTF1.Focus()
 
     End Sub
-    Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Dim sr As IO.StreamReader
         Dim verstring As String
         Do
@@ -239,7 +239,7 @@ Partial Public Class Form1
 
         Loop
     End Sub
-    Private Sub BackgroundWorker1_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs)
+    Private Sub BackgroundWorker1_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles BackgroundWorker1.ProgressChanged
         LinkLabel1.Visible = True
         LinkLabel1.Update()
         Using client As New Net.WebClient()

@@ -19,7 +19,7 @@ Module Harness
         cases.Add(New KeyValuePair(Of String, Action)(name, body))
     End Sub
 
-    ' Message boxes are modal: each one shown is recorded with its text and place, and closed
+    ' Message boxes are modal: each one shown is recorded as "caption|text" with its place, and closed
     ' at the next tick, so that the program has had a moment to place it.
     Private seen As Form
     Private Sub Closer_Tick(sender As Object, e As EventArgs) Handles Closer.Tick
@@ -29,10 +29,8 @@ Module Harness
                     seen = f
                     Exit Sub
                 End If
-                Dim t As String = f.Text
-                For Each c As Control In f.Controls
-                    t &= "|" & c.Text
-                Next
+                ' Mono's message box draws its text itself and keeps it in msgbox_text.
+                Dim t As String = f.Text & "|" & f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f).ToString
                 Boxes.Add(t)
                 BoxPlaces.Add(f.Bounds)
                 f.Close()
@@ -50,7 +48,7 @@ Module Harness
     End Sub
 
     Public Sub Raise(c As Control, method As String, e As EventArgs)
-        Dim m = GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {e.GetType()}, Nothing)
+        Dim m = c.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {e.GetType()}, Nothing)
         If m Is Nothing Then m = GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance)
         m.Invoke(c, New Object() {e})
         Application.DoEvents()
@@ -124,6 +122,9 @@ Module Harness
         File.Copy(Path.Combine(Dir, "Oats.ini"), Path.Combine(backup, "Oats.ini"))
         ' The README's start runs the program from its own folder.
         Environment.CurrentDirectory = Dir
+        ' The update check runs more than once in this one process, and each run keeps its
+        ' connection open: more connections than the default two keep the download from waiting.
+        Net.ServicePointManager.DefaultConnectionLimit = 10
         Closer.Start()
         JobTests.Register()
         Dim passed = 0, failed = 0

@@ -19,7 +19,10 @@ Module JobTests
         Add("J15 interlinear view", AddressOf InterlinearView)
         Add("J16 setup panel: fonts, serifs, index folders", AddressOf SetupPanel)
         Add("J17 help window", AddressOf HelpWindow)
+        Add("J20 index repair: Index2 converts an older KJ index", AddressOf IndexRepair)
+        Add("J21 maintenance keys", AddressOf MaintenanceKeys)
         Add("J18 settings kept over a restart", AddressOf SettingsKept)
+        Add("J19 update from the update server", AddressOf UpdateCheck)
     End Sub
 
     ' The window is opened once, as the program opens it, and every later test uses it.
@@ -28,7 +31,7 @@ Module JobTests
         Application.DoEvents()
         Check(F.GroupBox1.Visible, "book menu shown")
         Same("King James Version of the Bible", F.Label1.Text, "title")
-        Check(BibleVB.Module1.kjvText.StartsWith("Gen 1:1|"), "kjv.oat loaded")
+        Check(BibleVB.Module1.kjvText.StartsWith("[KJV]" & vbCrLf & "Gen 1:1|"), "kjv.oat loaded")
         Check(BibleVB.Module1.SopText.Contains("[AA1.1]"), "SOP.oat loaded")
         Check(BibleVB.Module1.LTtext <> "" And BibleVB.Module1.StrongText <> "" And BibleVB.Module1.HebrewText <> "", "collections loaded")
         Same(1100, F.Width, "window width from Oats.ini")
@@ -48,8 +51,8 @@ Module JobTests
         F.Button4.PerformClick()
         F.Button75.PerformClick()
         Same("Genesis", F.Label1.Text, "title")
-        Check(F.RTF1.Text.StartsWith("1:1|In the beginning God created"), "first verse with its id")
-        Check(F.RTF1.Text.Contains("3:3|But of the fruit") And Not F.RTF1.Text.Contains("Now these are the names"), "the whole book and no more")
+        Check(F.RTF1.Text.StartsWith("1:1| In the beginning God created"), "first verse with its id")
+        Check(F.RTF1.Text.Contains("3:3| But of the fruit") And Not F.RTF1.Text.Contains("Now these are the names"), "the whole book and no more")
         Check(BarIsHidden("3:1"), "verse ids painted from index/KJ.oat")
         Check(Not F.LinkLabel1.Visible, "the book's index section found")
     End Sub
@@ -274,10 +277,10 @@ Module JobTests
         OpenGenesis()
         SelectText("God saw")
         F.Button3.PerformClick()
-        Same("Gen1:4]8,7,Y;", IndexLine("KJ", "Gen1:4]"), "yellow entry on the verse's line")
+        Same("Gen1:4]9,7,Y;", IndexLine("KJ", "Gen1:4]"), "yellow entry on the verse's line")
         SelectText("Spirit")
         F.Button5.PerformClick()
-        Same("Gen1:2]98,6,B;NT;The Spirit moves BMspirit BMgrace", IndexLine("KJ", "Gen1:2]"), "blue entry ahead of the note")
+        Same("Gen1:2]99,6,B;NT;The Spirit moves BMspirit BMgrace", IndexLine("KJ", "Gen1:2]"), "blue entry ahead of the note")
         OpenActs()
         SelectText("Faith")
         F.Button6.PerformClick()
@@ -287,7 +290,7 @@ Module JobTests
         Same("AA1.3]9,4,P;", IndexLine("AA", "AA1.3]"), "pink entry in a title")
         OpenGenesis()
         ClickAt(F.RTF1, "God saw", "OnDoubleClick")
-        Same("8,7,Y;", BibleVB.Module1.hs, "reopened book finds the new highlight")
+        Same("9,7,Y;", BibleVB.Module1.hs, "reopened book finds the new highlight")
     End Sub
 
     Sub RemoveHighlights()
@@ -363,7 +366,7 @@ Module JobTests
         F.RTF3.Text = "CFGen1:1 and CFAA1.2 play PM1 and IMGcross end"
         ClickAt(F.RTF3, "CFGen1:1")
         ClickAt(F.RTF3, "CFAA1.2")
-        Same("Gen 1:1|OK AA1.2]|OK", String.Join(" ", Boxes), "CF links show the verse and the paragraph")
+        Same("Gen 1:1|In the beginning God created the heaven and the earth./AA1.2]|~AA Faith grows as the heart learns to trust and to obey. [AA1.2]", String.Join("/", Boxes).Replace(vbLf, "~"), "CF links show the verse and the paragraph")
         Dim box = BoxPlaces(0)
         Check(Math.Abs(box.Left + box.Width \ 2 - (F.Left + F.Width \ 2)) <= 1 And Math.Abs(box.Top + box.Height \ 2 - (F.Top + F.Height \ 2)) <= 1, "message box centred on the window")
         ClickAt(F.RTF3, "PM1")
@@ -415,7 +418,7 @@ Module JobTests
         OpenGenesis()
         F.Button173.PerformClick()
         Check(F.Button173.BackColor = Color.Gold, "Strong's on")
-        Check(F.RTF1.Text.StartsWith("1:1|In the beginning(7225-8)God(430)created(1254)"), "the book from kjs.oat with its numbers")
+        Check(F.RTF1.Text.StartsWith("1:1| In the beginning(7225-8)God(430)created(1254)"), "the book from kjs.oat with its numbers")
         ClickAt(F.RTF1, "430)")
         Check(F.RTF6.Visible And F.RTF6.Text.StartsWith("H430 'elohiym (el-o-heem'): God"), "the lexicon entry from StrongH.oat")
         Check(F.RTF6.Text.Contains("Alef"), "with the alphabet key")
@@ -428,7 +431,7 @@ Module JobTests
         Check(F.LV1.Visible, "LV1 lists the verses using the number")
         Same(14, F.LV1.Items.Count, "every verse with H430")
         Same("Gen 1:2|of God", F.LV1.Items(1).Text & F.LV1.Items(1).SubItems(1).Text, "with its English word")
-        Check(F.Label1.Text.StartsWith("Strongs Number Search  H430 'elohiym") And F.RTF1.Text.StartsWith("Gen 1:1|In the beginning God"), "first verse shown")
+        Check(F.Label1.Text.StartsWith("Strongs Number Search  H430 'elohiym") And F.RTF1.Text.StartsWith("Gen 1:1| In the beginning God"), "first verse shown")
         F.LV1.Items(0).Selected = False
         F.LV1.Items(3).Selected = True
         Same("Gen 1:4|", F.RTF1.Text.Substring(F.RTF1.SelectionStart, 8), "a selected row shows its verse")
@@ -444,7 +447,7 @@ Module JobTests
         Search("G26")
         Check(F.RTF6.Text.StartsWith("26 agape"), "Greek numbers in New Testament books")
         F.Button173.PerformClick()
-        Check(Not BibleVB.Module1.Strongs And F.RTF1.Text.StartsWith("1:1|In the beginning was the Word,"), "Strong's off")
+        Check(Not BibleVB.Module1.Strongs And F.RTF1.Text.StartsWith("1:1| In the beginning was the Word,"), "Strong's off")
     End Sub
 
     Function QuickLinear() As String
@@ -480,5 +483,91 @@ Module JobTests
         F.Button77.PerformClick()
         Check(Not BibleVB.Module1.grammar, "and back to the chapter")
         F.Button168.PerformClick()
+    End Sub
+    Sub ClickLink()
+        Raise(F.LinkLabel1, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(F.LinkLabel1.Links(0)))
+    End Sub
+
+    Sub IndexRepair()
+        File.Copy(Path.Combine(Dir, "Test", "kj.oat"), Path.Combine(Dir, "index", "KJ.oat"), True)
+        File.Delete(Path.Combine(Dir, "index", "KJ2.oat"))
+        OpenGenesis()
+        Check(F.LinkLabel1.Visible And F.LinkLabel1.Text = "Index2", "an older index shows Index2")
+        ClickLink()
+        Same("Gen1:1]0012,0009,Y;", IndexLine("KJ", "Gen1:1]"), "first verse keeps its entry")
+        Same("Gen1:2]99,0006,B;", IndexLine("KJ", "Gen1:2]"), "the chapter's entry moved to its verse")
+        Check(Not F.LinkLabel1.Visible, "link hidden after the repaint")
+        File.WriteAllText(Path.Combine(Dir, "index", "KJ.oat"), "[KJV]" & vbCrLf & "Exo1:1]" & vbCrLf & "ZZ]" & vbCrLf)
+        OpenGenesis()
+        Check(F.LinkLabel1.Visible And F.LinkLabel1.Text = "Index", "no section for the book shows Index")
+    End Sub
+
+    Sub MaintenanceKeys()
+        OpenGenesis()
+        File.Delete(Path.Combine(Dir, "KJQuick.txt"))
+        Key(F.RTF1, Keys.Home)
+        Dim q = File.ReadAllText(Path.Combine(Dir, "KJQuick.txt")).Split(vbCr(0))
+        Same("In the beginning God created the heaven and the earth. |Gen 1:1", q(0), "reference moved behind the text")
+        Same("done", Boxes.Last.Split("|"c)(1), "done said")
+        Dim kjs = Path.Combine(Dir, "kjs.oat")
+        Dim kept = File.ReadAllText(kjs)
+        Try
+            File.WriteAllText(kjs, kept.Replace("created(1254) the heaven(8064)", "created(1254) the heaven8064"))
+            Boxes.Clear()
+            F.TextBox1.Text = "lilongwe"
+            Key(F.TextBox1, Keys.Home)
+            Same(1, Boxes.Count, "one slip found: " & String.Join("/", Boxes))
+            Check(Boxes(0).Contains("the heaven8064"), "and shown: " & Boxes(0))
+        Finally
+            File.WriteAllText(kjs, kept)
+            F.TextBox1.Text = ""
+        End Try
+    End Sub
+
+    ' The update server stand-in serves ver.txt from stubs/update-server/www/Oats.
+    Function ServerFile(name As String) As String
+        Dim d = New DirectoryInfo(Dir)
+        Do Until Directory.Exists(Path.Combine(d.FullName, "stubs", "update-server"))
+            d = d.Parent
+        Loop
+        Return Path.Combine(d.FullName, "stubs", "update-server", "www", "Oats", name)
+    End Function
+
+    Sub WaitFor(cond As Func(Of Boolean))
+        Dim t0 = Now
+        Do Until cond() Or (Now - t0).TotalSeconds > 20
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    Sub UpdateCheck()
+        Dim ver = ServerFile("ver.txt")
+        Dim served = File.ReadAllText(ver)
+        For Each fl In {"Update.exe", "Update.log", "Oats.new"}
+            File.Delete(Path.Combine(Dir, fl))
+        Next
+        Try
+            WaitFor(Function() Not F.BackgroundWorker1.IsBusy)
+            F.BackgroundWorker1.RunWorkerAsync()
+            WaitFor(Function() Not F.BackgroundWorker1.IsBusy)
+            Check(Not F.LinkLabel1.Visible And Not File.Exists(Path.Combine(Dir, "Update.exe")), "the same version changes nothing")
+            File.WriteAllText(ver, "3.5.4" & vbCrLf)
+            F.BackgroundWorker1.RunWorkerAsync()
+            WaitFor(Function() File.Exists(Path.Combine(Dir, "Update.exe")))
+            Check(F.LinkLabel1.Visible And F.LinkLabel1.Text = "Update", "a newer version shows Update")
+            Check(File.Exists(Path.Combine(Dir, "Update.exe")), "and downloads Update.exe")
+        Finally
+            File.WriteAllText(ver, served)
+        End Try
+        ClickLink()
+        Same("Update", F.LinkLabel1.Text, "no Oats.new yet")
+        File.WriteAllText(Path.Combine(Dir, "Oats.new"), "")
+        ClickLink()
+        Same("Install", F.LinkLabel1.Text, "Oats.new there")
+        ClickLink()
+        WaitFor(Function() File.Exists(Path.Combine(Dir, "Update.log")))
+        Check(File.Exists(Path.Combine(Dir, "Update.log")), "Install runs Update.exe")
+        Check(Not F.Visible, "and closes the window")
     End Sub
 End Module
