@@ -1,7 +1,5 @@
 ' Runs the tests on one UI thread against the program's own Form1 default instance, which sits
 ' in this folder with BibleVB.exe and its data, and prints "N passed, N failed".
-Imports System.Reflection
-
 Module Harness
     Public ReadOnly Dir As String = Application.StartupPath
     Public ReadOnly Boxes As New List(Of String)

@@ -1,5 +1,3 @@
-Imports System.Linq
-
 Module JobTests
     Sub Register()
         Add("J1 start shows the Bible menu with Oats.ini applied", AddressOf StartShowsBibleMenu)
@@ -39,6 +37,7 @@ Module JobTests
         Same("index", BibleVB.Module1.indexPath, "index folder from Oats.ini")
         Same(2, BibleVB.Module1.History.Count, "history from Oats.ini")
     End Sub
+
     ' The first "|" of each verse line is painted white by Highlights, which runs through the
     ' book's section of index/KJ.oat. Mono draws no background colour in a RichTextBox, so the
     ' highlight entries themselves cannot be seen here.
@@ -70,6 +69,9 @@ Module JobTests
         Type(F.RTF1, "51")
         Key(F.RTF1, Keys.Enter)
         Same(at, F.RTF1.SelectionStart, "chapter past Genesis 50 ignored")
+        F.RTF1.Select(0, 20)
+        Key(F.RTF1, Keys.C Or Keys.Control)
+        Same("1:1  In the beginnin", Clipboard.GetText(), "Ctrl+C copies with bars as spaces")
         Type(F.RTF1, "SOP")
         Check(F.GroupBox3.Visible And Not F.GroupBox1.Visible, "SOP opens the writings menu")
         Key(F.RTF1, Keys.Escape)
