@@ -17,8 +17,8 @@ Module Harness
         cases.Add(New KeyValuePair(Of String, Action)(name, body))
     End Sub
 
-    ' Message boxes are modal: each one shown is recorded as "caption|text" with its place, and closed
-    ' at the next tick, so that the program has had a moment to place it.
+    ' Message boxes are modal: each one shown is recorded as "caption|text" with its place, and
+    ' closed at the next tick, so that the program has had a moment to place it.
     Private seen As Form
     Private Sub Closer_Tick(sender As Object, e As EventArgs) Handles Closer.Tick
         For Each f As Form In Application.OpenForms
@@ -47,7 +47,6 @@ Module Harness
 
     Public Sub Raise(c As Control, method As String, e As EventArgs)
         Dim m = c.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {e.GetType()}, Nothing)
-        If m Is Nothing Then m = GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance)
         m.Invoke(c, New Object() {e})
         Application.DoEvents()
     End Sub
