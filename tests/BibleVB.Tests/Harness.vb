@@ -92,14 +92,20 @@ Module Harness
         Key(F.TextBox1, Keys.Enter)
     End Sub
 
-    ' Each test starts from the shipped index folder and settings.
-    Private Sub Restore(backup As String)
+    ' Copies the index and media files and Oats.ini from one folder to another.
+    Private Sub CopyState(from As String, target As String)
         For Each d In New String() {"index", "media"}
-            For Each fl In Directory.GetFiles(Path.Combine(backup, d))
-                File.Copy(fl, Path.Combine(Dir, d, Path.GetFileName(fl)), True)
+            Directory.CreateDirectory(Path.Combine(target, d))
+            For Each fl In Directory.GetFiles(Path.Combine(from, d))
+                File.Copy(fl, Path.Combine(target, d, Path.GetFileName(fl)), True)
             Next
         Next
-        File.Copy(Path.Combine(backup, "Oats.ini"), Path.Combine(Dir, "Oats.ini"), True)
+        File.Copy(Path.Combine(from, "Oats.ini"), Path.Combine(target, "Oats.ini"), True)
+    End Sub
+
+    ' Each test starts from the shipped index folder and settings.
+    Private Sub Restore(backup As String)
+        CopyState(backup, Dir)
         For Each d In Directory.GetDirectories(Dir)
             If Not {"index", "media", "image", "Test"}.Contains(Path.GetFileName(d)) Then Directory.Delete(d, True)
         Next
@@ -110,13 +116,7 @@ Module Harness
     Sub Main()
         Dim backup = Path.Combine(Path.GetTempPath(), "biblevb-tests")
         If Directory.Exists(backup) Then Directory.Delete(backup, True)
-        For Each d In New String() {"index", "media"}
-            Directory.CreateDirectory(Path.Combine(backup, d))
-            For Each fl In Directory.GetFiles(Path.Combine(Dir, d))
-                File.Copy(fl, Path.Combine(backup, d, Path.GetFileName(fl)))
-            Next
-        Next
-        File.Copy(Path.Combine(Dir, "Oats.ini"), Path.Combine(backup, "Oats.ini"))
+        CopyState(Dir, backup)
         ' The README's start runs the program from its own folder.
         Environment.CurrentDirectory = Dir
         ' The update check runs more than once in this one process, and each run keeps its

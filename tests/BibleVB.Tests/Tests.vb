@@ -47,8 +47,7 @@ Module JobTests
     End Function
 
     Sub BookButtonOpensBook()
-        F.Button4.PerformClick()
-        F.Button75.PerformClick()
+        OpenGenesis()
         Same("Genesis", F.Label1.Text, "title")
         Check(F.RTF1.Text.StartsWith("1:1| In the beginning God created"), "first verse with its id")
         Check(F.RTF1.Text.Contains("3:3| But of the fruit") And Not F.RTF1.Text.Contains("Now these are the names"), "the whole book and no more")
@@ -57,8 +56,7 @@ Module JobTests
     End Sub
 
     Sub KeysMoveInTheReader()
-        F.Button4.PerformClick()
-        F.Button75.PerformClick()
+        OpenGenesis()
         Type(F.RTF1, "Joh")
         Same("John", F.Label1.Text, "book code opens John")
         Type(F.RTF1, "Gen")
@@ -87,8 +85,7 @@ Module JobTests
     End Function
 
     Sub SearchTheBible()
-        F.Button4.PerformClick()
-        F.Button75.PerformClick()
+        OpenGenesis()
         Search("beginning")
         Same("Gen 1:1|", Rows(), "search in the open book")
         F.Button4.PerformClick()
@@ -193,8 +190,7 @@ Module JobTests
         Same("Letters 1847 to 1915", F.Label1.Text, "at the start PageUp shows the title")
     End Sub
     Sub SetupPanel()
-        F.Button4.PerformClick()
-        F.Button75.PerformClick()
+        OpenGenesis()
         F.Button166.PerformClick()
         Check(F.GroupBox4.Visible, "SETUP opens the panel")
         F.TextBox3.Text = "18"
