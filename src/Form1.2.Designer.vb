@@ -450,7 +450,7 @@ Partial Class Form1
         Me.Button2.Location = New System.Drawing.Point(1120, 612)
         Me.Button2.Margin = New System.Windows.Forms.Padding(2)
         Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(66, 24)
+        Me.Button2.Size = New System.Drawing.Size(66, 28)
         Me.Button2.TabIndex = 7
         Me.Button2.Text = "HELP"
         Me.Button2.UseVisualStyleBackColor = False
@@ -1716,7 +1716,7 @@ Partial Class Form1
         Me.Button76.Location = New System.Drawing.Point(1119, 568)
         Me.Button76.Margin = New System.Windows.Forms.Padding(2)
         Me.Button76.Name = "Button76"
-        Me.Button76.Size = New System.Drawing.Size(66, 24)
+        Me.Button76.Size = New System.Drawing.Size(66, 28)
         Me.Button76.TabIndex = 17
         Me.Button76.Text = "SAVE"
         Me.Button76.UseVisualStyleBackColor = False
@@ -2923,7 +2923,7 @@ Partial Class Form1
         Me.Button146.Location = New System.Drawing.Point(1120, 542)
         Me.Button146.Margin = New System.Windows.Forms.Padding(2)
         Me.Button146.Name = "Button146"
-        Me.Button146.Size = New System.Drawing.Size(66, 24)
+        Me.Button146.Size = New System.Drawing.Size(66, 28)
         Me.Button146.TabIndex = 21
         Me.Button146.Text = "HITS"
         Me.Button146.UseVisualStyleBackColor = False
@@ -3035,7 +3035,7 @@ Partial Class Form1
         Me.Button170.Location = New System.Drawing.Point(608, 1)
         Me.Button170.Margin = New System.Windows.Forms.Padding(2)
         Me.Button170.Name = "Button170"
-        Me.Button170.Size = New System.Drawing.Size(95, 24)
+        Me.Button170.Size = New System.Drawing.Size(95, 28)
         Me.Button170.TabIndex = 36
         Me.Button170.Text = "HEBREW"
         Me.Button170.UseVisualStyleBackColor = False
@@ -3058,7 +3058,7 @@ Partial Class Form1
         Me.Button77.Location = New System.Drawing.Point(731, 1)
         Me.Button77.Margin = New System.Windows.Forms.Padding(2)
         Me.Button77.Name = "Button77"
-        Me.Button77.Size = New System.Drawing.Size(95, 24)
+        Me.Button77.Size = New System.Drawing.Size(95, 28)
         Me.Button77.TabIndex = 38
         Me.Button77.Text = "GRAMMAR"
         Me.Button77.UseVisualStyleBackColor = False
@@ -3173,7 +3173,7 @@ Partial Class Form1
         Me.Button177.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button177.Location = New System.Drawing.Point(102, 3)
         Me.Button177.Name = "Button177"
-        Me.Button177.Size = New System.Drawing.Size(50, 25)
+        Me.Button177.Size = New System.Drawing.Size(50, 28)
         Me.Button177.TabIndex = 2
         Me.Button177.Text = "IMG"
         Me.ToolTip154.SetToolTip(Me.Button177, "Image Link")
@@ -3185,7 +3185,7 @@ Partial Class Form1
         Me.Button176.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button176.Location = New System.Drawing.Point(56, 3)
         Me.Button176.Name = "Button176"
-        Me.Button176.Size = New System.Drawing.Size(42, 25)
+        Me.Button176.Size = New System.Drawing.Size(42, 28)
         Me.Button176.TabIndex = 1
         Me.Button176.Text = "PM"
         Me.ToolTip153.SetToolTip(Me.Button176, "Music")
@@ -3197,7 +3197,7 @@ Partial Class Form1
         Me.Button169.Font = New System.Drawing.Font("Microsoft Sans Serif", 7.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Button169.Location = New System.Drawing.Point(10, 2)
         Me.Button169.Name = "Button169"
-        Me.Button169.Size = New System.Drawing.Size(42, 25)
+        Me.Button169.Size = New System.Drawing.Size(42, 28)
         Me.Button169.TabIndex = 0
         Me.Button169.Text = "CF"
         Me.ToolTip152.SetToolTip(Me.Button169, "Cross-Reference")

@@ -786,9 +786,8 @@ Partial Public Class Form1
         End If
         If e.KeyCode = Keys.Down Then
             Dim iv As Integer = RTF4.GetFirstCharIndexOfCurrentLine()
-            ' KeyUp fires after the caret has already moved, and the line read here is the one
-            ' below the caret's line.
-            line = RTF4.Lines((RTF4.GetLineFromCharIndex(RTF4.SelectionStart) + 1))
+            ' KeyUp fires after the caret has already moved, so the caret's line is the one to open.
+            line = RTF4.Lines(RTF4.GetLineFromCharIndex(RTF4.SelectionStart))
             Dim e3 As Integer = InStr(line, "]")
             ' InStr is 1-based, so a length of e3 keeps everything up to and including the "]". If
             ' there is no "]", e3 is 0 and the line becomes empty.
@@ -796,7 +795,8 @@ Partial Public Class Form1
         End If
         If e.KeyCode = Keys.Up Then
             Dim iv As Integer = RTF4.GetFirstCharIndexOfCurrentLine()
-            line = RTF4.Lines((RTF4.GetLineFromCharIndex(RTF4.SelectionStart) + 1))
+            ' On the first line, the word above the references, the next line is read instead.
+            line = RTF4.Lines(RTF4.GetLineFromCharIndex(RTF4.SelectionStart) + If(iv = 0, 1, 0))
             Dim e3 As Integer = InStr(line, "]")
             line = line.Substring(0, e3)
             ' On the first line, Up only reselects the next line's reference and returns without

@@ -160,8 +160,8 @@ Partial Public Class Form1
                 End If
                 If parid.Substring(0, 2) = "PM" Then
                     '      ** Play the parID passed in 
-                    s1 = InStr(str, "PM") + 1
-                    ' s1 is the 1-based position of the "M" in "PM", which as a 0-based index
+                    s1 = InStr(s1, str, "PM") + 1
+                    ' s1 is the 1-based position of the "M" in the clicked "PM", which as a 0-based index
                     ' points just past it. s2 is the next space or line feed, or the text end if
                     ' there is neither. For "PM12 x", s1 = 2 and s2 = 5, so the slice is "12 " and
                     ' Trim leaves "12".
@@ -544,7 +544,9 @@ Partial Public Class Form1
         pd = 0
         If Button8.BackColor <> Color.HotPink Then Exit Sub
         If Button8.Text = "DELETE" Then
-            pos = CInt(RTHistory.GetLineFromCharIndex(RTHistory.SelectionStart) / 2 + 1)
+            ' The entry's place in the list counts the entry lines down to it, not the date
+            ' headers, which start with spaces.
+            pos = RTHistory.Lines.Take(RTHistory.GetLineFromCharIndex(RTHistory.SelectionStart) + 1).Count(Function(l) Not l.StartsWith(" "))
             ' The list is displayed newest first, so the display position is mirrored against
             ' History.Count to get the list index.
             pos = History.Count - pos

@@ -44,8 +44,8 @@ Partial Public Class Form1
                     End If
                     If str = "" Then
                         ' When str is empty, each distinct word is listed once, because Find
-                        ' returns -1 only for text not yet in RTF4.
-                        isp = RTF4.Find(s2)
+                        ' returns -1 only for a whole word not yet in RTF4.
+                        isp = RTF4.Find(s2, RichTextBoxFinds.WholeWord)
                         If isp < 0 Then
                             If s2 = "" Then
                                 RTF4.AppendText(s1 & vbCrLf)

@@ -208,7 +208,7 @@ Partial Public Class Form1
                     lmf = InStr(lmf, LTtext, "]") + 1
                     ' At most 2000000 characters are taken. Near the end of the text, the rest is
                     ' taken instead.
-                    If lmt > LTtext.Length - 2000000 Then
+                    If lmf > LTtext.Length - 2000000 Then
                         para = LTtext.Substring(lmf)
                     Else
                         para = LTtext.Substring(lmf, 2000000)
@@ -217,7 +217,7 @@ Partial Public Class Form1
                 If MSmode Then
                     lmf = InStr(lmf + 1, MStext, curpar)
                     lmf = InStr(lmf, MStext, "]") + 1
-                    If lmt > MStext.Length - 2000000 Then
+                    If lmf > MStext.Length - 2000000 Then
                         para = MStext.Substring(lmf)
                     Else
                         para = MStext.Substring(lmf, 2000000)
@@ -226,7 +226,7 @@ Partial Public Class Form1
                 If RHmode Then
                     lmf = InStr(lmf + 1, RHtext, curpar)
                     lmf = InStr(lmf, RHtext, "]") + 1
-                    If lmt > RHtext.Length - 2000000 Then
+                    If lmf > RHtext.Length - 2000000 Then
                         para = RHtext.Substring(lmf)
                     Else
                         para = RHtext.Substring(lmf, 2000000)
@@ -235,7 +235,7 @@ Partial Public Class Form1
                 If STmode Then
                     lmf = InStr(lmf + 1, STtext, curpar)
                     lmf = InStr(lmf, STtext, "]") + 1
-                    If lmt > STtext.Length - 2000000 Then
+                    If lmf > STtext.Length - 2000000 Then
                         para = STtext.Substring(lmf)
                     Else
                         para = STtext.Substring(lmf, 2000000)
@@ -379,12 +379,12 @@ Partial Public Class Form1
                     e.SuppressKeyPress = True
                 Else
                     If TextBox1.Text.Length = 2 Then
-                        ' LT and MS are handled apart from the table. Any other pair that is not
-                        ' in tx clears the entry and shows GroupBox3.
+                        ' LT and MS are handled apart from the table, and KJ waits for the V of
+                        ' "KJV". Any other pair that is not in tx clears the entry and shows GroupBox3.
                         If TextBox1.Text = "LT" Or TextBox1.Text = "MS" Then
                             ky = True
                             pt = TextBox1.Text
-                        Else
+                        ElseIf TextBox1.Text <> "KJ" Then
                             pp = InStr(tx, TextBox1.Text.ToUpper)
                             If pp = 0 Then
                                 RTF1.Visible = True
@@ -451,7 +451,7 @@ Partial Public Class Form1
                         ' CompareMethod.Text makes the book-code match ignore case. A match loads
                         ' the book at "1:1|".
                         pp = InStr("GEN EXO LEV NUM DEU JOS JDG RTH 1SA 2SA 1KI 2KI 1CH 2CH EZR NEH EST JOB PSA PRO ECC SOS ISA JER LAM EZE DAN HOS JOE AMO OBA JON MIC " &
-                                 "NAH HAB ZEP HAG ZEC MAL MAT MAR LUK JOH ACT ROM 1CO 2CO GAL EPH PHP COL 1TH 2TH 1TI 2TI TIT PHM HEB JAM 1PE 2PE 1JN 2JN 3JN JUD REV ZZZ", ar, CompareMethod.Text)
+                                 "NAH HAB ZEP HAG ZEC MAL MAT MAR LUK JOH ACT ROM 1CO 2CO GAL EPH PHP COL 1TH 2TH 1TI 2TI TIT PHM HEB JAM 1PE 2PE 1JN 2JN 3JN JUD REV", ar, CompareMethod.Text)
                         If pp > 0 Then
                             Allbible = False
                             biblechap = "1:1|"

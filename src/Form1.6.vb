@@ -33,7 +33,8 @@ Partial Public Class Form1
             End If
         Else
 
-            If RTF1.SelectionBackColor = Color.BurlyWood Then
+            ' A click inside a mark that Highlights painted for a note shows that note.
+            If NoteMarks.Exists(Function(m) RTF1.SelectionStart > m.Item1 And RTF1.SelectionStart <= m.Item1 + m.Item2) Then
 
                 'is user clicking on a bookmarked entry?
                 If KjvMode Then
@@ -302,7 +303,7 @@ Partial Public Class Form1
                 If st < 3 Then
                     hdr = hdr & "NT;" & t & vbCrLf ' adding new note
                 Else
-                    If Linear And t.Length > 6 Then
+                    If Linear And t.Length > 6 AndAlso Web.Document IsNot Nothing Then
 
                         ' In interlinear mode the note keeps the scroll offset of the "scr"
                         ' element inside "<offset>" markers. These go at the start of the note, or
@@ -355,7 +356,7 @@ Partial Public Class Form1
                 'after saving reset form
                 RTF1.Select(0, 0)
                 If RTF3.TextLength > 3 Then
-                    ShowNote("NT;" & RTF3.Text)
+                    ShowNote(RTF3.Text)
                 Else
                     Label13.Text = ""
                     RTF3.Visible = False
@@ -470,7 +471,7 @@ Partial Public Class Form1
 
             ' RTF \fs is in half-points, so size 12 gives \fs24. The colour table entries are \cf1
             ' green, \cf2 blue, \cf3 orange and \cf4 red.
-            Header = "{\rtf1\ansi\deff0{\fonttbl{\f0\fnil\fcharset0 " & RTF1.Font.FontFamily.Name & ";}}" & vbCrLf & "{\colortbl ;\red0\green128\blue0;\red0\green0\blue255;\red255\green165\blue0;\red255\green0\blue0;}" & vbCrLf & "\viewkind4\uc1\pard\lang1033\f0\fs" & (Convert.ToInt32(sz) * 2).ToString & " "
+            Header = "{\rtf1\ansi\deff0{\fonttbl{\f0\fnil\fcharset0 " & RTF1.Font.FontFamily.Name & ";}}" & vbCrLf & "{\colortbl ;\red0\green128\blue0;\red0\green0\blue255;\red255\green165\blue0;\red255\green0\blue0;}" & vbCrLf & "\viewkind4\uc1\pard\lang1033\f0\fs" & (x * 2).ToString & " "
 
         Else
             If x > 20 Then x = 20
@@ -794,7 +795,7 @@ Partial Public Class Form1
 
         ' New Testament book abbreviations choose the Greek dictionary. Every other book uses the
         ' Hebrew one.
-        If InStr("Mat Mar Luk Joh Act Rom 1Co 2Co Gal Eph Php Col 1Th 2Th 1Tm 2Tm Tit Phm Heb Jam 1Pe 2Pe 1Jn 2Jn 3Jn Jud Rev", biblebook) > 0 Then
+        If InStr("Mat Mar Luk Joh Act Rom 1Co 2Co Gal Eph Php Col 1Th 2Th 1Ti 2Ti Tit Phm Heb Jam 1Pe 2Pe 1Jn 2Jn 3Jn Jud Rev", biblebook) > 0 Then
             x = "Grk"
             temp = "StrongG.oat"
         Else

@@ -31,6 +31,7 @@ Partial Public Class Form1
             Case "Sos" : ccc = 8
             Case "Isa" : ccc = 66
             Case "Jer" : ccc = 52
+            Case "Lam" : ccc = 5
             Case "Eze" : ccc = 48
             Case "Dan" : ccc = 12
             Case "Hos" : ccc = 14

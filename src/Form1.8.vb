@@ -440,7 +440,7 @@ Partial Public Class Form1
                         lt = reader1.ReadLine
                         fs = InStr(lt, "]")
 
-                        If lt.Substring(fs - 2) = "1]" Then
+                        If lt.Substring(fs - 3) = ":1]" Then
                             Exit While
                         Else
                             sw = sw & lt & vbCrLf
@@ -478,7 +478,7 @@ Partial Public Class Form1
             IXTags(0) = st.Length
             ts = readi.ReadLine
             Tags(0) = ""
-            sw = ""
+            sw = "[KJV]" & vbCrLf
             While Not readi.EndOfStream
                 c = InStr(ts, "1]")
                 If c > 0 And c < 13 Then
@@ -586,6 +586,7 @@ Partial Public Class Form1
             Call DoLayout()
             Call Highlights()
         ElseIf LinkLabel1.Text = "Update" Then
+            Download()
             If File.Exists(Application.StartupPath & "\Oats.new") Then
                 LinkLabel1.Text = "Install"
             End If

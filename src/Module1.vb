@@ -104,6 +104,7 @@ Module Module1
     ''' </summary>
     Public srch As Array            'Multi search terms
     Public LastNote As String       'popup note from full mode
+    Public NoteMarks As New List(Of Tuple(Of Integer, Integer)) 'start and length of each note mark
     Public lastdn As Integer         'previous note position
     Public prevpar As String        'previous note paragraph
     ''' <summary>
@@ -195,7 +196,7 @@ Module Module1
                 Dim ScriptPath As String
 
                 ' Books in this New Testament list use the Greek lexicon; other codes use Hebrew.
-                If InStr("Mat Mar Luk Joh Act Rom 1Co 2Co Gal Eph Php Col 1Th 2Th 1Tm 2Tm Tit Phm Heb Jam 1Pe 2Pe 1Jn 2Jn 3Jn Jud Rev",
+                If InStr("Mat Mar Luk Joh Act Rom 1Co 2Co Gal Eph Php Col 1Th 2Th 1Ti 2Ti Tit Phm Heb Jam 1Pe 2Pe 1Jn 2Jn 3Jn Jud Rev",
                          biblebook) > 0 Then
                     ScriptPath = "Greek"
                 Else
@@ -233,12 +234,12 @@ Module Module1
                         ' none follows, findp stays empty.
                         findct = InStr(curlen, HebrewText, vbCrLf & "H")
                         If findct > 0 Then
-                            findp = HebrewText.Substring(curlen, findct - curlen)
+                            findp = HebrewText.Substring(curlen - 1, findct - curlen)
                         End If
                     Else
                         findct = InStr(curlen, GreekText, vbCrLf & "G")
                         If findct > 0 Then
-                            findp = GreekText.Substring(curlen, findct - curlen)
+                            findp = GreekText.Substring(curlen - 1, findct - curlen)
                         End If
                     End If
                     Form1.RTF6.Text = findp
@@ -758,7 +759,7 @@ Module Module1
                 MSmode = True
                 bkstr = MStext
             Case "RH"    ' Review and Herald Articles
-                Form1.Label1.Text = "Review & Herald  1851-1915,39,56-59"
+                Form1.Label1.Text = "Review && Herald  1851-1915,39,56-59"
                 SopMode = False
                 RHmode = True
                 bkstr = RHtext
@@ -784,6 +785,8 @@ Module Module1
             Case "1SP", "2SP", "3SP", "4SP"
             Case "5SP"
                 Form1.Label1.Text = "Spirit of Prophecy  1870-1884"
+            Case "SP"
+                Form1.Label1.Text = "Spirit of Prophecy Vol. 1"
             Case "TC"      'Bible Testimonies books
                 Form1.Label1.Text = "Testimonies to the Church Vol. 1 1855-1868"
             Case "1T" : Call TCtitle(1)
@@ -1086,8 +1089,8 @@ Module Module1
             "Mat Mar Luk Joh Act Rom 1Co 2Co Gal Eph Php Col 1Th 2Th 1Ti 2Ti Tit Phm Heb Jam 1Pe 2Pe 1Jn 2Jn 3Jn Jud Rev ZZZ"
         Dim kjsymb As String = " Genesis Exodus Leviticus Numbers Deuteronomy Joshua Jdg-Judges Rth-Ruth 1Samuel 2Samuel 1Kings 2Kings" &
             " 1Chronicles 2Chronicles Ezra Nehemiah Esther Job Psalms Proverbs Ecclesiastes Sos-Song.of.Solomon Isaiah Jeremiah Lamentations" &
-            " Ezekiel Daniel Hosea Joel Amos Obadiah Jonah Micah Nahum Habbakuk Zephaniah Haggai Zechariah Malachi Matthew Mark Luke John Acts" &
-            " Romans 1Corinthians 2Corinthains Galatians Ephesians Php-Philippians Colosians 1Thessalonians 2Thessalonians 1Timothy 2Timiothy" &
+            " Ezekiel Daniel Hosea Joel Amos Obadiah Jonah Micah Nahum Habakkuk Zephaniah Haggai Zechariah Malachi Matthew Mark Luke John Acts" &
+            " Romans 1Corinthians 2Corinthians Galatians Ephesians Php-Philippians Colossians 1Thessalonians 2Thessalonians 1Timothy 2Timothy" &
             " Titus Phm-Philemon Hebrews James 1Peter 2Peter 1Jn-1John 2Jn-2John 3Jn-3John Jude Revelation ZZZ"
 
         Dim visstate As Boolean
@@ -1269,6 +1272,7 @@ Module Module1
         Form1.RTF1.SelectAll()
         Form1.RTF1.SelectionBackColor = Color.White
         Form1.RTF1.DeselectAll()
+        NoteMarks.Clear()
         itxt = Form1.RTF1.Text   'all in rtftext
         If itxt = "" Then Exit Sub
 
@@ -1499,6 +1503,7 @@ Module Module1
                                     Form1.RTF1.SelectionLength = paraid.Length + 1
                                 End If
                                 Form1.RTF1.SelectionBackColor = Color.BurlyWood
+                                NoteMarks.Add(Tuple.Create(Form1.RTF1.SelectionStart, Form1.RTF1.SelectionLength))
                             End If
                             Exit While
                         End If
@@ -1680,7 +1685,7 @@ Module Module1
                         ' Book code
                         pt = str.Substring(0, 2)
                         chksup = True
-                        If lastpt.Substring(0, 2) <> pt Then
+                        If lastpt.Substring(0, 2) <> pt Or RtfText = "" Then
                             chksup = False
                             Call LoadSop(pt)
                         End If
@@ -2177,7 +2182,7 @@ Module Module1
         Form1.Button170.Visible = True
         bkcd = m.Substring(0, 3)
 
-        If (InStr("Mat Mar Luk Joh Act Rom 1Co 2Co Gal Eph Php Col 1Th 2Th 1Tm 2Tm Tit Phm Heb Jam 1Pe 2Pe 1Jn 2Jn 3Jn Jud Rev", bkcd) > 0) Then
+        If (InStr("Mat Mar Luk Joh Act Rom 1Co 2Co Gal Eph Php Col 1Th 2Th 1Ti 2Ti Tit Phm Heb Jam 1Pe 2Pe 1Jn 2Jn 3Jn Jud Rev", bkcd) > 0) Then
             ScriptPath = "Greek"
             Form1.Button170.Text = "GREEK"
         Else
@@ -2415,7 +2420,7 @@ Module Module1
         If segndx.Length > 6 Then
             If segndx.Substring(0, 3) = "NT;" Then
                 Form1.RTF6.Visible = False
-                ShowNote(segndx)
+                ShowNote(segndx.Substring(3))
                 Form1.RTF3.Left = Form1.RTF1.Left
                 Form1.RTF3.Width = Form1.RTF1.Width
                 Form1.RTF3.Top = Form1.RTF1.Height - 200

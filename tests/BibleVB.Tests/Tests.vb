@@ -70,8 +70,20 @@ Module JobTests
         F.RTF1.Select(0, 20)
         Key(F.RTF1, Keys.C Or Keys.Control)
         Same("1:1  In the beginnin", Clipboard.GetText(), "Ctrl+C copies with bars as spaces")
+        For Each book In {"Hab Habakkuk", "2Co 2Corinthians", "Col Colossians", "2Ti 2Timothy", "Lam Lamentations"}
+            Type(F.RTF1, book.Substring(0, 3))
+            Same(book.Substring(4), F.Label1.Text, "book title")
+        Next
+        Type(F.RTF1, "3")
+        Key(F.RTF1, Keys.Enter)
+        Same("3:1|", F.RTF1.Text.Substring(F.RTF1.SelectionStart - 4, 4), "chapter jump in Lamentations")
+        Type(F.RTF1, "zzz")
+        Same("Lamentations", F.Label1.Text, "the file's end marker is not a book")
         Type(F.RTF1, "SOP")
         Check(F.GroupBox3.Visible And Not F.GroupBox1.Visible, "SOP opens the writings menu")
+        Type(F.RTF1, "KJV")
+        Check(F.GroupBox1.Visible And Not F.GroupBox3.Visible, "KJV opens the Bible menu")
+        Type(F.RTF1, "SOP")
         Key(F.RTF1, Keys.Escape)
         Check(F.GroupBox1.Visible, "Escape switches back to the Bible menu")
     End Sub
@@ -130,10 +142,14 @@ Module JobTests
         Check(F.RTF1.Text.Contains("[3T1.1]") And Not F.RTF1.Text.Contains("[1T1.1]"), "volume 3 shown")
         F.Button1.PerformClick()
         F.Button145.PerformClick()
+        Same("Spirit of Prophecy Vol. 1", F.Label1.Text, "SP opens volume 1")
         Key(F.RTF1, Keys.D2)
         Check(F.RTF1.Text.Contains("[2SP1.1]") And Not F.RTF1.Text.Contains("[1SP"), "digit picks SP volume 2")
         Type(F.RTF1, "GC")
         Same("Great Controversy between Christ and Satan 1888", F.Label1.Text, "typed title code")
+        F.Button1.PerformClick()
+        F.Button94.PerformClick()
+        Same("Review && Herald  1851-1915,39,56-59", F.Label1.Text, "the & of a title shown as written")
     End Sub
 
     Sub Pick(n As Integer)
@@ -170,6 +186,11 @@ Module JobTests
         F.Button164.PerformClick()
         Search("hope")
         Same("AA1.3]", Rows(), "an open title searches itself")
+        F.Button1.PerformClick()
+        Search("trial")
+        Same("AA1.3]", F.LV2.Items(0).Text, "first hit in the first title")
+        Same("Acts of the Apostles 1911", F.Label1.Text, "and opened")
+        Same("trial", F.RTF1.SelectedText, "term marked")
     End Sub
 
     Sub PageThroughLetters()
@@ -188,6 +209,39 @@ Module JobTests
         Key(F.RTF1, Keys.PageUp)
         Key(F.RTF1, Keys.PageUp)
         Same("Letters 1847 to 1915", F.Label1.Text, "at the start PageUp shows the title")
+        ' Letters of 2,500,000 characters, with their index: the first block stops near
+        ' 2,000,000 and PageDown shows the rest. The window is opened again to read them.
+        Dim lt = Path.Combine(Dir, "LT.oat")
+        Dim kept = File.ReadAllBytes(lt)
+        Dim text As New Text.StringBuilder, index As New Text.StringBuilder("[LT]" & vbCrLf)
+        Dim n = 0
+        Do While text.Length < 2500000
+            n += 1
+            text.Append("LT Faith grows as the heart learns to trust and to obey. [Lt" & n & "-1900.1]" & vbCr)
+            index.Append("Lt" & n & "-1900.1]" & vbCrLf)
+        Loop
+        Try
+            File.WriteAllText(lt, text.ToString)
+            File.WriteAllText(Path.Combine(Dir, "index", "LT.oat"), index.ToString & "ZZ]" & vbCrLf)
+            Restart()
+            F.Button1.PerformClick()
+            F.Button87.PerformClick()
+            Check(Not F.RTF1.Text.EndsWith("[Lt" & n & "-1900.1]"), "first block")
+            F.RTF1.Select(F.RTF1.TextLength, 0)
+            Key(F.RTF1, Keys.PageDown)
+            Check(F.RTF1.Text.EndsWith("[Lt" & n & "-1900.1]"), "the rest of the letters")
+        Finally
+            File.WriteAllBytes(lt, kept)
+            Restart()
+        End Try
+    End Sub
+
+    ' Closes the window and opens it again, as a new start does, so its data files are read anew.
+    Sub Restart()
+        F.Close()
+        BibleVB.Module1.History.Clear()
+        F.Show()
+        Application.DoEvents()
     End Sub
     Sub SetupPanel()
         OpenGenesis()
@@ -200,6 +254,7 @@ Module JobTests
         F.TextBox3.Text = "30"
         Key(F.TextBox3, Keys.Enter)
         Same(20.0F, F.RTF1.Font.Size, "reader font held at 20")
+        Check(BibleVB.Module1.Header.Contains("\fs40 "), "and the RTF header too")
         F.TextBox4.Text = "14"
         Key(F.TextBox4, Keys.Enter)
         Check(F.LV2.Font.Size = 14.0F And F.RTF3.Font.Size = 14.0F, "list and pane fonts")
@@ -309,13 +364,15 @@ Module JobTests
         Same("AA1.1]", IndexLine("AA", "AA1.1]"), "removed from the title's index")
     End Sub
 
-    ' Mono's RichTextBox draws no background and reads back the last colour set, so the note
-    ' mark (BurlyWood) is found by a click only on the last line that Highlights paints: the
-    ' note goes on Genesis 3:2, after the pink entry of 3:1.
+    ' In Genesis the last colour Highlights sets is the pink of 3:1, not a note mark's.
     Sub Notes()
         OpenGenesis()
+        ClickAt(F.RTF1, "1:2|")
+        Same("The Spirit moves BMspirit BMgrace", F.RTF3.Text.Replace(vbCr, ""), "clicking a noted id shows its note")
+        ClickAt(F.RTF1, "1:2|")
+        Check(Not F.RTF3.Visible, "clicking it again hides the note")
         ClickAt(F.RTF1, "3:2|")
-        Check(F.RTF3.Visible And F.Button76.Text = "SAVE", "clicking the id opens the note pane")
+        Check(F.RTF3.Visible And F.RTF3.Text = "" And F.Button76.Text = "SAVE", "an id without a note opens the empty editor")
         F.RTF3.Text = "Eve and the tree" & vbLf & "second line"
         F.Button76.PerformClick()
         Same("Gen3:2]NT;Eve and the tree<R>second line", IndexLine("KJ", "Gen3:2]"), "note stored with <R>")
@@ -334,6 +391,8 @@ Module JobTests
         F.RTF3.Text = "Faith note"
         KeyUp(F.RTF3, Keys.S Or Keys.Control)
         Same("AA1.2]NT;Faith note", IndexLine("AA", "AA1.2]"), "Ctrl+S saves the edited note")
+        KeyUp(F.RTF3, Keys.S Or Keys.Control)
+        Same("AA1.2]NT;Faith note", IndexLine("AA", "AA1.2]"), "and saves it again as it is")
     End Sub
 
     Sub NoteLinks()
@@ -361,7 +420,7 @@ Module JobTests
         F.RTF3.Select(0, 0)
         F.Button176.PerformClick()
         Check(F.RTF3.Text.StartsWith("PMsee"), "PM button inserts the tag")
-        F.RTF3.Text = "CFGen1:1 and CFAA1.2 play PM1 and IMGcross end"
+        F.RTF3.Text = "CFGen1:1 and CFAA1.2 play PM7 or PM1 and IMGcross end"
         ClickAt(F.RTF3, "CFGen1:1")
         ClickAt(F.RTF3, "CFAA1.2")
         Same("Gen 1:1|In the beginning God created the heaven and the earth./AA1.2]|~AA Faith grows as the heart learns to trust and to obey. [AA1.2]", String.Join("/", Boxes).Replace(vbLf, "~"), "CF links show the verse and the paragraph")
@@ -382,18 +441,29 @@ Module JobTests
         Same("Genesis", F.Label1.Text, "double-click on a cf link opens it")
     End Sub
 
+    ' Up and Down are taken after the caret has moved, so the caret is put on the line the key
+    ' moves it to.
+    Sub ArrowTo(line As Integer, k As Keys)
+        F.RTF4.Select(F.RTF4.GetFirstCharIndexFromLine(line), 0)
+        KeyUp(F.RTF4, k)
+    End Sub
+
     Sub Bookmarks()
         OpenGenesis()
+        ClickAt(F.RTF1, "2:2|")
+        F.RTF3.Text = "Run the race BMrace BMmark"
+        F.Button76.PerformClick()
         F.Button167.PerformClick()
-        Same("BOOKMARKS|spirit|grace|word|", F.RTF4.Text.Replace(vbCr, "").Replace(vbLf, "|"), "each bookmark word once")
+        Same("BOOKMARKS|spirit|grace|race|mark|word|", F.RTF4.Text.Replace(vbCr, "").Replace(vbLf, "|"), "each bookmark word once")
         ClickAt(F.RTF4, "grace")
         Same("grace|Gen1:2] grace|AA1.2] CFAA1.1|", F.RTF4.Text.Replace(vbCr, "").Replace(vbLf, "|"), "the word's references")
-        ClickAt(F.RTF4, "AA1.2]")
-        Same("Acts of the Apostles 1911", F.Label1.Text, "a reference opens its title")
-        F.RTF4.Select(0, 0)
-        KeyUp(F.RTF4, Keys.Down)
-        Same("Genesis", F.Label1.Text, "Down opens the next reference")
+        ArrowTo(2, Keys.Down)
+        Same("Acts of the Apostles 1911", F.Label1.Text, "Down opens the next reference")
+        ArrowTo(1, Keys.Up)
+        Same("Genesis", F.Label1.Text, "Up opens the one above")
         Same("1:2|", F.RTF1.Text.Substring(F.RTF1.SelectionStart, 4), "at the verse")
+        ArrowTo(3, Keys.Down)
+        Same("Genesis", F.Label1.Text, "Down past the last reference opens nothing")
         ClickAt(F.RTF4, "grace")
         Check(F.RTF4.Text.StartsWith("BOOKMARKS"), "the header line lists the words again")
     End Sub
@@ -407,8 +477,13 @@ Module JobTests
         ClickAt(F.RTHistory, "Joh3:16")
         Same("John", F.Label1.Text, "an entry opens its reference")
         Same("3:16|", F.RTF1.Text.Substring(F.RTF1.SelectionStart, 5), "at the verse")
+        ClickAt(F.RTF1, "same was", "OnDoubleClick")
+        F.Button9.PerformClick()
+        F.Button9.PerformClick()
+        Same("      " & today & "|Joh1:2|Gen1:2|      12,02 2026|Joh3:16", String.Join("|", F.RTHistory.Lines.Take(5)), "two entries today")
+        ClickAt(F.RTHistory, "Joh1:2")
         F.Button8.PerformClick()
-        Check(Not F.RTHistory.Text.Contains("Joh3:16") And BibleVB.Module1.History.Count = 2, "DELETE removes it")
+        Same("      " & today & "|Gen1:2|      12,02 2026|Joh3:16|      12,01 2026|Gen1:1|", F.RTHistory.Text.Replace(vbCr, "").Replace(vbLf, "|"), "DELETE removes the selected entry")
         Key(F.RTF1, Keys.Escape)
         Check(Not F.RTHistory.Visible, "Escape closes the history")
     End Sub
@@ -427,25 +502,38 @@ Module JobTests
         ClickAt(F.RTF1, "430)")
         ClickAt(F.RTF6, "H430")
         Check(F.LV1.Visible, "LV1 lists the verses using the number")
-        Same(14, F.LV1.Items.Count, "every verse with H430")
+        Same(17, F.LV1.Items.Count, "every verse with H430")
         Same("Gen 1:2|of God", F.LV1.Items(1).Text & F.LV1.Items(1).SubItems(1).Text, "with its English word")
         Check(F.Label1.Text.StartsWith("Strongs Number Search  H430 'elohiym") And F.RTF1.Text.StartsWith("Gen 1:1| In the beginning God"), "first verse shown")
-        F.LV1.Items(0).Selected = False
-        F.LV1.Items(3).Selected = True
-        Same("Gen 1:4|", F.RTF1.Text.Substring(F.RTF1.SelectionStart, 8), "a selected row shows its verse")
+        For Each row As ListViewItem In F.LV1.Items
+            F.LV1.SelectedItems(0).Selected = False
+            row.Selected = True
+            If row.Index > 0 Then Same(row.Text, F.RTF1.Text.Substring(F.RTF1.SelectionStart, row.Text.Length), "a selected row shows its verse")
+        Next
         Key(F.RTF1, Keys.Escape)
         Check(Not F.LV1.Visible, "Escape closes LV1")
         OpenGenesis()
         F.Button173.PerformClick()
-        Search("H430")
-        Check(F.RTF6.Visible And F.RTF6.Text.StartsWith("430 'elohiym"), "search by number")
         Search("light")
         Check(F.RTF6.Text.TrimStart.StartsWith("light: bright, clear"), "search by the word at the start of an entry line")
+        Search("H430")
+        Check(F.RTF6.Visible And F.RTF6.Text.StartsWith("H430 'elohiym"), "search by number")
+        ClickAt(F.RTF6, "H430")
+        Same(17, F.LV1.Items.Count, "the entry found lists its verses")
+        Key(F.RTF1, Keys.Escape)
         Type(F.RTF1, "Joh")
+        F.Button173.PerformClick()
         Search("G26")
-        Check(F.RTF6.Text.StartsWith("26 agape"), "Greek numbers in New Testament books")
+        Check(F.RTF6.Text.StartsWith("G26 agape"), "Greek numbers in New Testament books")
         F.Button173.PerformClick()
         Check(Not BibleVB.Module1.Strongs And F.RTF1.Text.StartsWith("1:1| In the beginning was the Word,"), "Strong's off")
+        Type(F.RTF1, "1Ti")
+        F.Button173.PerformClick()
+        ClickAt(F.RTF1, "2316)")
+        Check(F.RTF6.Text.StartsWith("G2316 theos"), "1 Timothy uses the Greek lexicon")
+        Search("G26")
+        ClickAt(F.RTF6, "G26")
+        Same("Rom 5:8|", F.RTF1.Text.Substring(F.RTF1.SelectionStart, 8), "the first verse with G26 shown")
     End Sub
 
     Function QuickLinear() As String
@@ -461,11 +549,10 @@ Module JobTests
         Check(F.Web.Visible And F.Button168.BackColor = Color.Gold And F.Button170.Text = "HEBREW", "page shown")
         Dim q = QuickLinear()
         Check(q.Contains("onclick='strn(""7225"")'>7225 </a><br><b><font style='color:blue'>1:1 </font> בְּרֵאשִׁית</b><br>be-re-shit<br>In&nbsp;the&nbsp;beginning"), "Hebrew layout of the words")
-        Same("NT;Creation chapter note", F.RTF3.Text, "the chapter's note under the page")
-        ' A longer edit of an existing note reads the page's scroll offset, which Mono cannot.
-        F.RTF3.Text = "Light"
+        Same("Creation chapter note", F.RTF3.Text, "the chapter's note under the page")
+        F.RTF3.Text &= " more"
         F.Button76.PerformClick()
-        Same("Gen1]NT;Light", IndexLine("KJIL", "Gen1]"), "the note saved on the chapter's line")
+        Same("Gen1]NT;Creation chapter note more", IndexLine("KJIL", "Gen1]"), "the note saved on the chapter's line")
         F.Button170.PerformClick()
         Check(QuickLinear().Contains("<div dir='rtl'><span>&nbsp;<b><font style='color:blue'>1:1 </font> בְּרֵאשִׁית</span>"), "script-only layout")
         F.Button170.PerformClick()
@@ -495,9 +582,21 @@ Module JobTests
         Same("Gen1:1]0012,0009,Y;", IndexLine("KJ", "Gen1:1]"), "first verse keeps its entry")
         Same("Gen1:2]99,0006,B;", IndexLine("KJ", "Gen1:2]"), "the chapter's entry moved to its verse")
         Check(Not F.LinkLabel1.Visible, "link hidden after the repaint")
-        File.WriteAllText(Path.Combine(Dir, "index", "KJ.oat"), "[KJV]" & vbCrLf & "Exo1:1]" & vbCrLf & "ZZ]" & vbCrLf)
-        OpenGenesis()
+        Same("[KJV]", File.ReadLines(Path.Combine(Dir, "index", "KJ.oat")).First, "header kept")
+        ' An index of the older kind, one line a chapter, in a folder of its own: Index merges
+        ' the served KJ.oat into it, and Index2 then gives each verse its own line.
+        Dim old = File.ReadAllLines(ServerFile("KJ.oat")).Where(Function(l) l.EndsWith(":1]")).Select(Function(l) l.Substring(0, 3) & " " & l.Substring(3, l.Length - 6) & "]")
+        Directory.CreateDirectory(Path.Combine(Dir, "Old"))
+        File.WriteAllText(Path.Combine(Dir, "Old", "KJ.oat"), String.Join(vbCrLf, old).Replace("Gen 1]", "Gen 1] 12,9,Y;").Replace("Gen 2]", "Gen 2] 14,7,G;").Replace("Exo 1]", "Exo 1] 5,4,B;") & vbCrLf & "ZZ]" & vbCrLf)
+        F.Button166.PerformClick()
+        F.ComboBox1.SelectedItem = "Old"
         Check(F.LinkLabel1.Visible And F.LinkLabel1.Text = "Index", "no section for the book shows Index")
+        ClickLink()
+        Dim lines = File.ReadAllLines(Path.Combine(Dir, "Old", "KJ.oat")).Where(Function(l) l <> "").ToArray
+        Same("[KJV]|Gen1:1]12,9,Y;", String.Join("|", lines.Take(2)), "header and the first verse's entry")
+        Check(lines.Contains("Gen2:1]14,7,G;") And lines.Contains("Exo1:1]5,4,B;"), "each chapter's entries on its first verse")
+        Dim verses = File.ReadAllLines(Path.Combine(Dir, "kjv.oat")).Skip(1).Select(Function(l) l.Substring(0, l.IndexOf("|")).Replace(" ", "") & "]")
+        Same(String.Join(" ", verses).Replace("ZZZ]", "ZZ]"), String.Join(" ", lines.Skip(1).Select(Function(l) l.Substring(0, l.IndexOf("]") + 1))), "one line a verse, through Rev22:21]")
     End Sub
 
     Sub MaintenanceKeys()
@@ -559,10 +658,8 @@ Module JobTests
             File.WriteAllText(ver, served)
         End Try
         ClickLink()
-        Same("Update", F.LinkLabel1.Text, "no Oats.new yet")
-        File.WriteAllText(Path.Combine(Dir, "Oats.new"), "")
-        ClickLink()
-        Same("Install", F.LinkLabel1.Text, "Oats.new there")
+        Check(File.Exists(Path.Combine(Dir, "Oats.new")), "Update downloads Oats.new")
+        Same("Install", F.LinkLabel1.Text, "and offers Install")
         ClickLink()
         WaitFor(Function() File.Exists(Path.Combine(Dir, "Update.log")))
         Check(File.Exists(Path.Combine(Dir, "Update.log")), "Install runs Update.exe")
