@@ -161,8 +161,8 @@ Partial Public Class Form1
                 If parid.Substring(0, 2) = "PM" Then
                     '      ** Play the parID passed in 
                     s1 = InStr(s1, str, "PM") + 1
-                    ' s1 is the 1-based position of the "M" in the clicked "PM", which as a 0-based index
-                    ' points just past it. s2 is the next space or line feed, or the text end if
+                    ' s1 is the 1-based position of the "M" in the clicked "PM", which as a 0-based
+                    ' index points just past it. s2 is the next space or line feed, or the text end if
                     ' there is neither. For "PM12 x", s1 = 2 and s2 = 5, so the slice is "12 " and
                     ' Trim leaves "12".
                     s2 = InStr(s1, str, " ")

@@ -380,7 +380,8 @@ Partial Public Class Form1
                 Else
                     If TextBox1.Text.Length = 2 Then
                         ' LT and MS are handled apart from the table, and KJ waits for the V of
-                        ' "KJV". Any other pair that is not in tx clears the entry and shows GroupBox3.
+                        ' "KJV". Any other pair that is not in tx clears the entry and shows
+                        ' GroupBox3.
                         If TextBox1.Text = "LT" Or TextBox1.Text = "MS" Then
                             ky = True
                             pt = TextBox1.Text
