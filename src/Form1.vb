@@ -226,11 +226,11 @@ Partial Public Class Form1
                 Exit Do
 
             Catch ex As Net.WebException
-                If InStr(ex.ToString, "Unable to connect to remote server") > 0 Then
+                If ex.Status = Net.WebExceptionStatus.ConnectFailure Then
                     Exit Do
-                ElseIf InStr(ex.ToString, "remote name could not be resolved") > 0 Then
+                ElseIf ex.Status = Net.WebExceptionStatus.NameResolutionFailure Then
                     Exit Do
-                ElseIf InStr(ex.ToString, "The operation has timed out") > 0 Then
+                ElseIf ex.Status = Net.WebExceptionStatus.Timeout Then
                     Exit Do
                 Else
                     MsgBox(ex.ToString)

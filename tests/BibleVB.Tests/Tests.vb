@@ -646,6 +646,13 @@ Module JobTests
         Next
         Try
             WaitFor(Function() Not F.BackgroundWorker1.IsBusy)
+            ' A server that cannot be reached (a proxy on a closed port) ends the check quietly.
+            Dim proxy = Net.WebRequest.DefaultWebProxy
+            Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:9")
+            F.BackgroundWorker1.RunWorkerAsync()
+            WaitFor(Function() Not F.BackgroundWorker1.IsBusy)
+            Net.WebRequest.DefaultWebProxy = proxy
+            Check(Not F.BackgroundWorker1.IsBusy And Boxes.Count = 0 And Not F.LinkLabel1.Visible, "no server: no message box, no Update link")
             F.BackgroundWorker1.RunWorkerAsync()
             WaitFor(Function() Not F.BackgroundWorker1.IsBusy)
             Check(Not F.LinkLabel1.Visible And Not File.Exists(Path.Combine(Dir, "Update.exe")), "the same version changes nothing")
