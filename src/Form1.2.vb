@@ -861,7 +861,7 @@ Partial Public Class Form1
                 If bb = "Ms" Then
                     e3 = InStr(MStext, line)
                 End If
-                e3 = InStr(bb, line, CompareMethod.Binary)
+                If bb <> "Lt" And bb <> "Ms" Then e3 = InStr(results, line, CompareMethod.Binary)
                 GetSopParid(e3)
             End If
             ' fpt is read only after the Parid call above has run.

@@ -89,48 +89,52 @@ Partial Public Class Form1
                         str = parid.Substring(2)
                         command = parid.Substring(2, 2).ToUpper
                         searching = True
-                        If command = "LT" Then
-                            fpt = InStr(Module1.LTtext, str)
-                            LTmode = True
-                            parid = GetSopParid(fpt)
-                            str = LTtext.Substring(fpt, cpt - fpt)
-                        ElseIf command = "MS" Then
-                            fpt = InStr(Module1.MStext, str)
-                            MSmode = True
-                            parid = GetSopParid(fpt)
-                            str = MStext.Substring(fpt, cpt - fpt)
-                        ElseIf command = "RH" Then
-                            fpt = InStr(Module1.RHtext, str)
-                            RHmode = True
-                            parid = GetSopParid(fpt)
-                            str = RHtext.Substring(fpt, cpt - fpt)
-                        ElseIf command = "ST" Then
-                            fpt = InStr(Module1.STtext, str)
-                            STmode = True
-                            parid = GetSopParid(fpt)
-                            str = STtext.Substring(fpt, cpt - fpt)
-                        Else
-                            fpt = InStr(Module1.SopText, str)
-                            SopMode = True
-                            ' Allmode is raised only for the duration of the SopText lookup.
-                            Allmode = True
-                            parid = GetSopParid(fpt)
-                            Allmode = False
-                            str = SopText.Substring(fpt, cpt - fpt)
-                        End If
-                        searching = False
-                        Module1.KjvMode = False
-                        Module1.SopMode = False
-                        Module1.LTmode = False
-                        Module1.MSmode = False
-                        Module1.RHmode = False
-                        Module1.STmode = False
-                        If txt = "KJV" Then Module1.KjvMode = True
-                        If txt = "SOP" Then Module1.SopMode = True
-                        If txt = "LT" Then Module1.LTmode = True
-                        If txt = "MS" Then Module1.MSmode = True
-                        If txt = "RH" Then Module1.RHmode = True
-                        If txt = "ST" Then Module1.STmode = True
+                        Try
+                            If command = "LT" Then
+                                fpt = InStr(Module1.LTtext, str)
+                                LTmode = True
+                                parid = GetSopParid(fpt)
+                                str = LTtext.Substring(fpt, cpt - fpt)
+                            ElseIf command = "MS" Then
+                                fpt = InStr(Module1.MStext, str)
+                                MSmode = True
+                                parid = GetSopParid(fpt)
+                                str = MStext.Substring(fpt, cpt - fpt)
+                            ElseIf command = "RH" Then
+                                fpt = InStr(Module1.RHtext, str)
+                                RHmode = True
+                                parid = GetSopParid(fpt)
+                                str = RHtext.Substring(fpt, cpt - fpt)
+                            ElseIf command = "ST" Then
+                                fpt = InStr(Module1.STtext, str)
+                                STmode = True
+                                parid = GetSopParid(fpt)
+                                str = STtext.Substring(fpt, cpt - fpt)
+                            Else
+                                fpt = InStr(Module1.SopText, str)
+                                SopMode = True
+                                ' Allmode is raised only for the duration of the SopText lookup.
+                                Allmode = True
+                                parid = GetSopParid(fpt)
+                                Allmode = False
+                                str = SopText.Substring(fpt, cpt - fpt)
+                            End If
+                        Finally
+                            ' The saved mode is restored even when the lookup fails.
+                            searching = False
+                            Module1.KjvMode = False
+                            Module1.SopMode = False
+                            Module1.LTmode = False
+                            Module1.MSmode = False
+                            Module1.RHmode = False
+                            Module1.STmode = False
+                            If txt = "KJV" Then Module1.KjvMode = True
+                            If txt = "SOP" Then Module1.SopMode = True
+                            If txt = "LT" Then Module1.LTmode = True
+                            If txt = "MS" Then Module1.MSmode = True
+                            If txt = "RH" Then Module1.RHmode = True
+                            If txt = "ST" Then Module1.STmode = True
+                        End Try
                     Else
                         ' "Gen1:1" becomes "Gen 1:1|", with a space after the three-letter book
                         ' code. The trailing "|" matches the verse terminator, so "Gen 1:1" does
@@ -166,7 +170,7 @@ Partial Public Class Form1
                     ' there is neither. For "PM12 x", s1 = 2 and s2 = 5, so the slice is "12 " and
                     ' Trim leaves "12".
                     s2 = InStr(s1, str, " ")
-                    If s2 = 0 Then
+                    If s2 = 0 Or (InStr(s1, str, vbLf) > 0 And InStr(s1, str, vbLf) < s2) Then
                         s2 = InStr(s1, str, vbLf)
                         If s2 = 0 Then
                             s2 = str.Length
@@ -215,11 +219,12 @@ Partial Public Class Form1
             '       ** PLAY MP3
             If str.Substring(0, 2) = "PM" Then
                 p = InStr(str, " ")
+                If InStr(str, vbLf) > 0 And (InStr(str, vbLf) < p Or p = 0) Then p = InStr(str, vbLf)
                 If p = 0 Then
                     str = str.Substring(2)
                 Else
-                    ' Keeps the characters between "PM" and the first space. With no space, the
-                    ' whole rest of the text is the clip id.
+                    ' Keeps the characters between "PM" and the first space or line feed. With
+                    ' neither, the whole rest of the text is the clip id.
                     str = str.Substring(2, p - 2).Trim()
                 End If
                 Play(str)

@@ -57,7 +57,7 @@ Partial Public Class Form1
                     If str = s2 Then
                         ' A matching word appends the parid and the rest of the line. KJSS parids
                         ' get a leading ".".
-                        If fn = "KJSS" Then s3 = "." & s3
+                        If fn = "KJSS" And Not s3.StartsWith(".") Then s3 = "." & s3
                         RTF4.AppendText(s3 & " " & s1 & vbCrLf)
                         CountAll += 1
                     End If
@@ -140,6 +140,8 @@ Partial Public Class Form1
         ' A paragraph with no index entry gets no selection, and HiEdit is left unchanged.
         If inx = 0 Then Exit Sub
         ipt = InStr(inx, hndx, vbCrLf)
+        ' An entry on the file's last line, with no line break after it, is given one.
+        If ipt = 0 Then hndx &= vbCrLf : ipt = hndx.Length - 1
         firstndx = hndx.Substring(0, inx - 1)
         lastndx = hndx.Substring(ipt + 1)
 
@@ -176,8 +178,9 @@ Partial Public Class Form1
 
             'look for next highlight
             inx = InStr(ipt2, hndx, ";") + 1
-            ' Stops near the end of the entry or at an "NT;" marker.
-            If inx > hndx.Length - 3 OrElse hndx.Substring(inx, 3) = "NT;" Then Exit Do
+            ' Stops at the last entry (no ";" after it), near the end of the entry or at an "NT;"
+            ' marker.
+            If inx = 1 OrElse inx > hndx.Length - 3 OrElse hndx.Substring(inx - 1, 3) = "NT;" Then Exit Do
         Loop
 
         ' The hit test reaches one character before the highlight. With ist 10 and ilt 5, itmp

@@ -30,7 +30,7 @@ Partial Public Class Form1
             Dim ref As String
             Dim rf As String
             Dim guts As String
-            While Not sr.EndOfStream
+            While ln IsNot Nothing
                 If ln = "ZZ" Then
                     startpara = startpara & ln & Chr(13)
                 End If
@@ -43,11 +43,12 @@ Partial Public Class Form1
                     guts = ln.Substring(pp + 1)
                     ref = guts & " |" & rf.Substring(0, Len(rf) - 1)
                     startpara = startpara & ref & Chr(13)
-                Else
+                ElseIf ln <> "ZZ" Then
                     startpara = startpara & ln & Chr(13)
                 End If
                 ln = sr.ReadLine
             End While
+            sr.Close()
             Dim sw As StreamWriter
             sw = My.Computer.FileSystem.OpenTextFileWriter(Application.StartupPath & "\KJQuick.txt", False)
             sw.WriteLine(startpara)
@@ -71,7 +72,7 @@ Partial Public Class Form1
             End If
         ElseIf e.KeyCode = Keys.Left Then
             If HiEdit Then
-                RTF1.SelectionStart -= 1
+                If RTF1.SelectionStart > 0 Then RTF1.SelectionStart -= 1
                 e.SuppressKeyPress = True
             End If
         ElseIf e.KeyCode = Keys.PageUp Then  'previous paragraph
@@ -162,6 +163,8 @@ Partial Public Class Form1
                     ' lmf moves back by the length shown, so the next PageUp searches before this
                     ' block.
                     lmf = lmf - para.Length
+                    ' The marker before this block is the one the next PageUp looks for.
+                    prevpar = curpar
                     Label1.Text = curpar
                     Label1.Refresh()
                     ' Text may hold bare CR or CRLF breaks. Each break becomes an RTF \par
@@ -288,7 +291,7 @@ Partial Public Class Form1
             Else
                 ' For codes such as "3T", a digit picks that volume. Its text runs up to the next
                 ' volume's marker, and volume 9 ends at "[WF".
-                If pt.Substring(1) = "T" Then
+                If pt.Substring(1) = "T" And IsNumeric(pt.Substring(0, 1)) Then
                     para = Chr(e.KeyCode) & "T"
                     If InStr(" 1T2T3T4T5T6T7T8T9T", para) > 0 Then
                         pt = para
@@ -358,7 +361,7 @@ Partial Public Class Form1
         Else
             ' Key codes 65 to 90 are the letters A to Z. tx lists the two-letter collection codes,
             ' each preceded by a space.
-            If e.KeyCode > 64 And e.KeyCode < 91 Then   'SUPPORTS LEGACY PARAGRAPH HANDLING
+            If e.KeyCode > 64 And e.KeyCode < 91 And Not e.Control Then   'SUPPORTS LEGACY PARAGRAPH HANDLING
                 Dim tx As String
                 tx = " AA AM CO DA ED EV EW GC HS LP LS MB MH PP PK SC SG SJ SP 1T 2T 3T 4T 5T 6T 7T 8T 9T WF AD AV AC AG AY BA BE BS BT BU CA CE CG " &
                     "CN CR CU DS EC EM FP GA GB GD GH GM GT GS HR HM IR LU ME MM MG MN MW MR NR NS NY NP NI NU OL OW " &

@@ -20,12 +20,12 @@ Partial Public Class Form1
             ' Finds the parenthesised Strong's number around the click. st is the 1-based position
             ' of "(", used here as a 0-based start, so the text begins just after it. With "(" at
             ' 5 and ")" at 10, Substring(5, 4) gives the four characters between them.
-            st = InStrRev(s, "(", RTF1.SelectionStart)
-            en = InStr(RTF1.SelectionStart, s, ")")
+            st = InStrRev(s, "(", Math.Max(1, RTF1.SelectionStart))
+            en = InStr(Math.Max(1, RTF1.SelectionStart), s, ")")
 
-            ' A gap of 8 or more is not treated as a Strong's number, and the click falls through
-            ' without a lookup.
-            If (en - st) < 8 Then
+            ' A gap of 8 or more, or no ")" after the "(", is not treated as a Strong's number, and
+            ' the click falls through without a lookup.
+            If (en - st) < 8 And en > st Then
                 temp = s.Substring(st, en - st - 1)
                 ShowStrongs(temp)
                 DoLayout()
@@ -351,7 +351,7 @@ Partial Public Class Form1
 
                 Dim newfile As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(ndxpath, False)
 
-                newfile.WriteLine(n & hdr & f)
+                newfile.Write(n & hdr & f)
                 newfile.Close()
                 'after saving reset form
                 RTF1.Select(0, 0)
@@ -452,8 +452,8 @@ Partial Public Class Form1
     Private Sub SetRtfFont(ByVal sz As String, ByVal rt As Integer)
 
         Dim x As Integer
-        ' Non-numeric input throws here. The size is then held between 10 and 20.
-        x = Convert.ToInt32(sz)
+        ' Non-numeric input changes nothing. The size is then held between 10 and 20.
+        If Not Integer.TryParse(sz, x) Then Exit Sub
         If x < 10 Then x = 10
         If rt = 1 Then
             If x > 20 Then x = 20
@@ -489,7 +489,7 @@ Partial Public Class Form1
             t = RTF1.Text
             t = t.Replace("(", "\fs12(")
             t = t.Replace(")", ")\fs28")
-            t = t.Replace(vbCr, "\par" & vbCrLf)
+            t = t.Replace(vbLf, "\par" & vbCrLf)
             t = t.Replace("<R>", "\par" & vbCrLf)
 
             RTF1.Rtf = Header & "   " & t
@@ -830,6 +830,7 @@ Partial Public Class Form1
 
                     If InStr(entry.Substring(0, entry.Length), m) > 0 Then
 
+                        st = RTF6.TextLength
                         RTF6.AppendText(entry & vbCrLf)
 
                         StrongEntry = entry
@@ -844,7 +845,7 @@ Partial Public Class Form1
                             entry = sr.ReadLine
                         Loop
                         ' The entry header line is shown in red.
-                        RTF6.Select(0, en)
+                        RTF6.Select(st, en)
                         RTF6.SelectionColor = Color.Red
                         RTF6.Select(0, 0)
                         rtf3changed = False
@@ -853,6 +854,7 @@ Partial Public Class Form1
 
                     End If
                 Loop
+                sr.Close()
 
                 RTF6.AppendText(vbCrLf & vbCrLf)
 

@@ -260,10 +260,9 @@ Partial Public Class Form1
 
             Next
 
-            ' InStr tests the typed name as a substring of the joined folder list, so a name that
-            ' is only part of an existing folder name counts as found. An empty name also counts
-            ' as found, because InStr returns 1 for an empty search string.
-            If InStr(aa, tx) = 0 Then
+            ' The typed name is tested against the whole names in the joined folder list. An empty
+            ' name counts as found.
+            If tx <> "" And InStr(" " & aa, " " & tx & " ") = 0 Then
                 ' When the name is not found, the panel is enlarged to 280 to show the current
                 ' index path beside the typed name. Button171_Click and Button172_Click shrink it
                 ' back to 175.
@@ -308,11 +307,11 @@ Partial Public Class Form1
             ' New index copies always start from the startup folder's "index" folder. Copying
             ' fails if the target already exists.
             My.Computer.FileSystem.CopyDirectory((Application.StartupPath + "\index"), apx)
+            indexPath = ComboBox1.Text
         Catch
             MsgBox("Directory not created. May already exist or original index folder not found.")
         End Try
 
-        indexPath = ComboBox1.Text
         GroupBox4.Height = 175
         LoadCombo()
     End Sub
@@ -390,9 +389,7 @@ Partial Public Class Form1
         Dim grm As String = ""
         If Button170.Text = "GREEK" Then
             If Button77.BackColor = Color.White Then
-                ' This relative path resolves against the current working directory, not the
-                ' startup folder.
-                Dim reader As StreamReader = My.Computer.FileSystem.OpenTextFileReader("Greek.htm")
+                Dim reader As StreamReader = My.Computer.FileSystem.OpenTextFileReader(Application.StartupPath & "\Greek.htm")
                 While (reader.EndOfStream <> True)
                     ' Lines are joined with no separator, so text split across a line break runs
                     ' together.

@@ -161,7 +161,7 @@ Partial Public Class Form1
             Label1.Text = "Strongs Number Search  " + StrongEntry & " Found: " & LV1.Items.Count.ToString
             Label1.Refresh()
             Label1.Visible = True
-            Label13.Text = lst & " Found"
+            Label13.Text = LV1.Items.Count & " Found"
             Label13.Refresh()
             lst = InStr(sx, "|", CompareMethod.Text)
             Web.Visible = False
@@ -233,6 +233,7 @@ Partial Public Class Form1
                 PictureBox2.Width = RTF1.Width - 200
                 PictureBox2.Height = RTF1.Height
                 PictureBox2.SizeMode = PictureBoxSizeMode.Zoom
+                If PictureBox2.Image IsNot Nothing Then PictureBox2.Image.Dispose()
                 PictureBox2.Image = Image.FromFile(Application.StartupPath & "/image/" & ln)
             End If
         End If
@@ -259,7 +260,8 @@ Partial Public Class Form1
         st = LV1.SelectedItems(0).SubItems.Item(1).Text
         fn = RTF1.Find(st, stx, RichTextBoxFinds.None)
         If fn > 0 Then RTF1.SelectionStart = fn
-        RTF1.SelectionLength = st.Length
+        ' A word that is not found leaves nothing marked.
+        If fn > 0 Then RTF1.SelectionLength = st.Length Else RTF1.SelectionLength = 0
         RTF1.SelectionBackColor = Color.Plum
         RTF1.Select(stx, 0)
         RTF1.ScrollToCaret()
@@ -491,7 +493,7 @@ Partial Public Class Form1
                         Ctag = ""
                     End If
                     n = 1
-                    Do Until n > 9
+                    Do Until n > 10
                         Tags(n) = ""
                         IXTags(n) = 0
                         n += 1
@@ -523,7 +525,7 @@ Partial Public Class Form1
                             st = ts.Substring(c + 1, lb - c - 2)
                             lp = Convert.ToInt32(st)
                             n = 0
-                            While n < 10
+                            While n < 11
                                 If lp < IXTags(n) Then
                                     Tags(n) = Tags(n) & lp.ToString & ts.Substring(lb - 1, m - lb + 1)
                                     Exit While
@@ -546,7 +548,7 @@ Partial Public Class Form1
                 End If
                 sw = sw & ts & Ctag & vbCrLf
                 n = 1
-                While n < 10
+                While n < 11
                     If Tags(n) = "" Then Exit While
                     sw = sw & Tags(n) & vbCrLf
                     n += 1
@@ -573,7 +575,9 @@ Partial Public Class Form1
                 Try
                     writer = My.Computer.FileSystem.OpenTextFileWriter(indexPath & "\KJ.oat", False)
                 Catch ex As Exception
-                    Continue Do
+                    ' While the file cannot be written, the user may try again or give up.
+                    If MsgBox(ex.Message, MsgBoxStyle.RetryCancel) = MsgBoxResult.Retry Then Continue Do
+                    Exit Sub
                 End Try
                 Exit Do
             Loop

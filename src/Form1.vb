@@ -222,6 +222,7 @@ Partial Public Class Form1
                 Dim stream As IO.Stream = src.OpenRead("http://www.updates.example/Oats/ver.txt")
                 sr = New IO.StreamReader(stream)
                 verstring = sr.ReadLine
+                sr.Close()
                 If verstring > ver Then BackgroundWorker1.ReportProgress(50)
                 Exit Do
 
@@ -233,7 +234,9 @@ Partial Public Class Form1
                 ElseIf ex.Status = Net.WebExceptionStatus.Timeout Then
                     Exit Do
                 Else
+                    ' Any other failure is shown once, and the check gives up.
                     MsgBox(ex.ToString)
+                    Exit Do
                 End If
             End Try
 

@@ -154,7 +154,7 @@ Module Module1
         End If
 
         If KjvMode Then
-            If Allbible Then 'All books
+            If Allbible Or biblebook = "" Then 'All books, also with no book loaded
                 RtfText = kjvText
             Else
                 ' InStr is 1-based and Substring 0-based, so -1 turns the match position into a
@@ -1104,7 +1104,7 @@ Module Module1
         If curary = 0 Then
             'Show KJV All books
             bk = Form1.Label1.Text.Substring(0, 3)      'Current book
-            curary = InStr(kjvBks, bk.substring(0, 3), vbTextCompare)
+            curary = InStr(kjvBks, " " & bk.substring(0, 3), vbTextCompare)
         Else
             bk = kjvBks.Substring(curary, 3)
         End If
@@ -1363,7 +1363,7 @@ Module Module1
                 endar = curary + 3
             End If
 
-            curndx = ndx.Substring(curary, endar - (curary + fndx.Length) + 1)
+            curndx = ndx.Substring(curary, endar - curary)
 
         End If 'Kjv End
 
@@ -1614,12 +1614,15 @@ Module Module1
         ' In interlinear view, the chapter is drawn, then the verse is found by sending Ctrl+F to
         ' the browser and pasting it. This replaces the clipboard contents.
         If Linear Then
-            Interlinear(str.substring(0, vpt - 1))
-            tstr = str.substring(vpt + 1).Trim
+            ' The spaces are gone from str by now, so the colon is found again and the book code
+            ' is set apart from the chapter as Interlinear expects, "Gen 3:16|".
+            vpt = InStr(str, ":")
+            Interlinear(str.substring(0, 3) & " " & str.substring(3))
+            tstr = str.substring(vpt).Trim
             If tstr.Length > 0 Then
                 Form1.Web.Focus()
                 SendKeys.Send("^f")
-                Clipboard.SetText(str.substring(vpt + 1).Trim)
+                Clipboard.SetText(tstr)
                 SendKeys.Send("^v")
             End If
 
@@ -2224,7 +2227,7 @@ Module Module1
 
         Dim last As String
         ' Find chapter line in file
-        Dim strmf As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader("Linear.oat")
+        Dim strmf As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(System.Windows.Forms.Application.StartupPath & "\Linear.oat")
         While (Not strmf.EndOfStream)
             itr = strmf.ReadLine
             If itr = "~" & m Or itr = "~ " & m Then Exit While
@@ -2707,6 +2710,9 @@ Module Module1
 
             If c = "D" Then
                 MsgBox("Delete highlight?")
+                ' The id line keeps its note, if any, and loses its highlight entries.
+                curary = InStr(sagray, "NT;")
+                sagray = sagray.Substring(0, InStr(sagray, "]")) & If(curary > 0, sagray.Substring(curary - 1), "") & vbCrLf
             Else
                 ' The new entry goes before "NT;" so the note stays at the end of the line.
                 curary = InStr(sagray, "NT;")
