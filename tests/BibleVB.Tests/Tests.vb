@@ -197,6 +197,9 @@ Module JobTests
         F.Button1.PerformClick()
         F.Button87.PerformClick()
         Same("Letters Unpublished 1846-1915", F.Label1.Text, "Letters opened")
+        Key(F.RTF1, Keys.D3)
+        Check(F.Label1.Text = "Letters Unpublished 1846-1915" And Not F.RTF1.Text.Contains("[3T"), "a digit in Letters opens no Testimonies volume")
+        F.TextBox1.Text = ""
         Check(F.RTF1.Text.StartsWith("LT The grace") And F.RTF1.Text.EndsWith("[Lt3-1848.2]"), "first block")
         F.RTF1.Select(10, 0)
         Key(F.RTF1, Keys.PageDown)
@@ -209,13 +212,14 @@ Module JobTests
         Key(F.RTF1, Keys.PageUp)
         Key(F.RTF1, Keys.PageUp)
         Same("Letters 1847 to 1915", F.Label1.Text, "at the start PageUp shows the title")
-        ' Letters of 2,500,000 characters, with their index: the first block stops near
-        ' 2,000,000 and PageDown shows the rest. The window is opened again to read them.
+        ' Letters of 4,500,000 characters, with their index: each block stops near 2,000,000
+        ' characters, so PageDown shows the rest on its second block, and PageUp steps back block
+        ' by block to the start. The window is opened again to read them.
         Dim lt = Path.Combine(Dir, "LT.oat")
         Dim kept = File.ReadAllBytes(lt)
         Dim text As New Text.StringBuilder, index As New Text.StringBuilder("[LT]" & vbCrLf)
         Dim n = 0
-        Do While text.Length < 2500000
+        Do While text.Length < 4500000
             n += 1
             text.Append("LT Faith grows as the heart learns to trust and to obey. [Lt" & n & "-1900.1]" & vbCr)
             index.Append("Lt" & n & "-1900.1]" & vbCrLf)
@@ -226,10 +230,19 @@ Module JobTests
             Restart()
             F.Button1.PerformClick()
             F.Button87.PerformClick()
-            Check(Not F.RTF1.Text.EndsWith("[Lt" & n & "-1900.1]"), "first block")
+            Dim last = "[Lt" & n & "-1900.1]"
+            Check(Not F.RTF1.Text.EndsWith(last), "first block")
             F.RTF1.Select(F.RTF1.TextLength, 0)
             Key(F.RTF1, Keys.PageDown)
-            Check(F.RTF1.Text.EndsWith("[Lt" & n & "-1900.1]"), "the rest of the letters")
+            Check(Not F.RTF1.Text.EndsWith(last) And Not F.RTF1.Text.Contains("[Lt1-1900.1]"), "the second block")
+            F.RTF1.Select(F.RTF1.TextLength, 0)
+            Key(F.RTF1, Keys.PageDown)
+            Check(F.RTF1.Text.EndsWith(last), "the rest of the letters")
+            For Each press In {1, 2}
+                F.RTF1.Select(0, 0)
+                Key(F.RTF1, Keys.PageUp)
+            Next
+            Check(F.RTF1.Text.Contains("[Lt1-1900.1]") And Not F.RTF1.Text.Contains(last), "PageUp twice: back to the first block")
         Finally
             File.WriteAllBytes(lt, kept)
             Restart()
@@ -250,6 +263,9 @@ Module JobTests
         F.TextBox3.Text = "18"
         Key(F.TextBox3, Keys.Enter)
         Same(18.0F, F.RTF1.Font.Size, "reader font size")
+        F.TextBox3.Text = "big"
+        Key(F.TextBox3, Keys.Enter)
+        Same(18.0F, F.RTF1.Font.Size, "a size that is not a number changes nothing")
         Check(BibleVB.Module1.Header.Contains("\fs36 "), "RTF header size")
         F.TextBox3.Text = "30"
         Key(F.TextBox3, Keys.Enter)
@@ -355,6 +371,10 @@ Module JobTests
         ClickAt(F.RTF1, "without form", "OnDoubleClick")
         Same("DELALL", BibleVB.Module1.hs, "no highlight there: the paragraph")
         Check(F.RTF1.SelectedText.Contains("without form, and void"), "paragraph selected")
+        F.RTF1.Select(0, 0)
+        Key(F.RTF1, Keys.Left)
+        Same(0, F.RTF1.SelectionStart, "Left at the text's start stays there")
+        ClickAt(F.RTF1, "without form", "OnDoubleClick")
         F.Button8.PerformClick()
         Same("Gen1:2]NT;The Spirit moves BMspirit BMgrace", IndexLine("KJ", "Gen1:2]"), "ERASE clears its entries and keeps the note")
         OpenActs()
@@ -362,6 +382,13 @@ Module JobTests
         Same("grace", F.RTF1.SelectedText, "highlight in a title")
         Key(F.RTF1, Keys.Delete)
         Same("AA1.1]", IndexLine("AA", "AA1.1]"), "removed from the title's index")
+        ' Return ends the editing; ERASE then clears the entries of the caret's verse.
+        OpenGenesis()
+        ClickAt(F.RTF1, "beginning", "OnDoubleClick")
+        Key(F.RTF1, Keys.Enter)
+        SelectText("beginning")
+        F.Button8.PerformClick()
+        Same("Gen1:1]|Gen1:2]NT;The Spirit moves BMspirit BMgrace", IndexLine("KJ", "Gen1:1]") & "|" & IndexLine("KJ", "Gen1:2]"), "ERASE outside editing keeps the lines apart")
     End Sub
 
     ' In Genesis the last colour Highlights sets is the pink of 3:1, not a note mark's.
@@ -385,6 +412,13 @@ Module JobTests
         F.RTF3.Text = ""
         F.Button76.PerformClick()
         Same("Gen3:2]", IndexLine("KJ", "Gen3:2]"), "an emptied note removes NT;")
+        ' The last verse of a book is the last line of the book's part of the index.
+        ClickAt(F.RTF1, "3:3|")
+        F.RTF3.Text = "The last verse"
+        F.Button76.PerformClick()
+        OpenGenesis()
+        ClickAt(F.RTF1, "3:3|")
+        Same("The last verse", F.RTF3.Text.Replace(vbCr, ""), "a note on a book's last verse shown")
         OpenActs()
         ClickAt(F.RTF1, "AA1.2]")
         Same("A note on grace BMgrace CFAA1.1|", F.RTF3.Text.Replace(vbCr, "|").Replace(vbLf, "|"), "a title's note shown")
@@ -437,6 +471,15 @@ Module JobTests
         Same("Return", F.Button166.Text, "picture view")
         F.Button166.PerformClick()
         Same("Setup", F.Button166.Text, "Return leaves it")
+        ' A PM link at a line's end ends there, clicked or double-clicked on its start.
+        F.RTF3.Text = "hear PM1" & vbLf & "then PM7" & vbLf & "more text"
+        ClickAt(F.RTF3, "PM1")
+        Check(F.Player.URL.EndsWith("\1.mp3"), "PM at a line end plays its own clip: " & F.Player.URL)
+        ClickAt(F.RTF3, "PM1")
+        F.RTF3.Select(F.RTF3.Text.IndexOf("PM7"), 0)
+        Raise(F.RTF3, "OnDoubleClick", EventArgs.Empty)
+        Check(F.Player.URL.EndsWith("\7.mp3"), "and so on a double-click: " & F.Player.URL)
+        F.RTF3.Text = "CFGen1:1 and more"
         ClickAt(F.RTF3, "CFGen1:1", "OnDoubleClick")
         Same("Genesis", F.Label1.Text, "double-click on a cf link opens it")
     End Sub
@@ -499,6 +542,11 @@ Module JobTests
         Check(F.RTF6.Text.Contains("Alef"), "with the alphabet key")
         F.RTF6.Select(0, 7)
         Same(Color.Red.ToArgb, F.RTF6.SelectionColor.ToArgb, "header in red")
+        For Each at In {0, F.RTF1.TextLength}
+            F.RTF1.Select(at, 0)
+            Click(F.RTF1)
+            Check(F.RTF6.Text.StartsWith("H430 'elohiym"), "a click with no number around it looks nothing up")
+        Next
         ClickAt(F.RTF1, "7225-8")
         Check(F.RTF6.Text.StartsWith("H7225 re'shiyth") And F.RTF6.Text.Contains("H8 'obed"), "a compound shows both entries")
         ClickAt(F.RTF1, "430)")
@@ -563,6 +611,11 @@ Module JobTests
         F.Button168.PerformClick()
         Same("Interlinear Greek-English Text For Joh 1", F.Label1.Text, "New Testament chapter")
         Check(QuickLinear().Contains("<b><font style='color:blue'>1:1</font></b>") And QuickLinear().Contains("onclick='strn(""G3056"")'>G3056</a><br>λόγος<br>logos<br>Word"), "Greek layout")
+        ' A search hit, "Joh 3:16", opens its chapter's page.
+        Search("loved")
+        Pick(0)
+        Same("Interlinear Greek-English Text For Joh 3", F.Label1.Text, "a hit opens its chapter's page")
+        KeyUp(F.LV2, Keys.Escape)
         F.Button77.PerformClick()
         Check(BibleVB.Module1.grammar And F.Button77.BackColor = Color.Yellow, "grammar page")
         F.Button77.PerformClick()
@@ -578,6 +631,13 @@ Module JobTests
         File.Delete(Path.Combine(Dir, "index", "KJ2.oat"))
         OpenGenesis()
         Check(F.LinkLabel1.Visible And F.LinkLabel1.Text = "Index2", "an older index shows Index2")
+        ' While KJ.oat cannot be written, the repair asks; closing the box gives up, and the
+        ' link stays for another try. (Mono's refused open empties KJ.oat; the repair works from
+        ' KJ2.oat.)
+        Using busy As New FileStream(Path.Combine(Dir, "index", "KJ.oat"), FileMode.Open, FileAccess.Read, FileShare.Read)
+            ClickLink()
+        End Using
+        Check(Boxes.Count = 1 And Boxes(0).Contains("KJ.oat") And F.LinkLabel1.Visible, "a busy index: one message, the link kept")
         ClickLink()
         Same("Gen1:1]0012,0009,Y;", IndexLine("KJ", "Gen1:1]"), "first verse keeps its entry")
         Same("Gen1:2]99,0006,B;", IndexLine("KJ", "Gen1:2]"), "the chapter's entry moved to its verse")
@@ -653,6 +713,15 @@ Module JobTests
             WaitFor(Function() Not F.BackgroundWorker1.IsBusy)
             Net.WebRequest.DefaultWebProxy = proxy
             Check(Not F.BackgroundWorker1.IsBusy And Boxes.Count = 0 And Not F.LinkLabel1.Visible, "no server: no message box, no Update link")
+            ' A server without ver.txt: its error is shown once and the check ends.
+            File.Move(ver, ver & ".away")
+            Try
+                F.BackgroundWorker1.RunWorkerAsync()
+                WaitFor(Function() Not F.BackgroundWorker1.IsBusy)
+            Finally
+                File.Move(ver & ".away", ver)
+            End Try
+            Check(Not F.BackgroundWorker1.IsBusy And Boxes.Count = 1 And Boxes(0).Contains("404"), "not found: one message: " & String.Join("/", Boxes))
             F.BackgroundWorker1.RunWorkerAsync()
             WaitFor(Function() Not F.BackgroundWorker1.IsBusy)
             Check(Not F.LinkLabel1.Visible And Not File.Exists(Path.Combine(Dir, "Update.exe")), "the same version changes nothing")
