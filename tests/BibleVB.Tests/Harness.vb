@@ -119,9 +119,6 @@ Module Harness
         CopyState(Dir, backup)
         ' The README's start runs the program from its own folder.
         Environment.CurrentDirectory = Dir
-        ' The update check runs more than once in this one process, and each run keeps its
-        ' connection open: more connections than the default two keep the download from waiting.
-        Net.ServicePointManager.DefaultConnectionLimit = 10
         Closer.Start()
         JobTests.Register()
         Dim passed = 0, failed = 0
