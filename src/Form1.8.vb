@@ -259,9 +259,8 @@ Partial Public Class Form1
         RTF1.SelectionBackColor = Color.White
         st = LV1.SelectedItems(0).SubItems.Item(1).Text
         fn = RTF1.Find(st, stx, RichTextBoxFinds.None)
-        If fn > 0 Then RTF1.SelectionStart = fn
         ' A word that is not found leaves nothing marked.
-        If fn > 0 Then RTF1.SelectionLength = st.Length Else RTF1.SelectionLength = 0
+        If fn > 0 Then RTF1.Select(fn, st.Length) Else RTF1.SelectionLength = 0
         RTF1.SelectionBackColor = Color.Plum
         RTF1.Select(stx, 0)
         RTF1.ScrollToCaret()
