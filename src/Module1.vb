@@ -1252,7 +1252,7 @@ Module Module1
         Dim vsid As String = ""
         Dim paraid As String = ""
         Dim itxt As String
-        Dim phind As String = ""
+        Dim lastparid As String = ""
         Dim fndx As String = ""
         Dim sndx As String = ""
         Dim ndx As String = ""
@@ -1397,11 +1397,11 @@ Module Module1
                 ' nothing is painted.
                 paraid = GetSopParid(10)
                 searching = True
-                phind = GetSopParid(itxt.Length - 20)
+                lastparid = GetSopParid(itxt.Length - 20)
                 curary = InStr(ndx, paraid) - 1
-                endar = InStr(phind, "]")
-                phind = phind.Substring(0, endar)
-                endar = InStr(ndx, phind)
+                endar = InStr(lastparid, "]")
+                lastparid = lastparid.Substring(0, endar)
+                endar = InStr(ndx, lastparid)
                 sp = InStr(endar, ndx, vbCrLf)
 
                 If sp < curary Then
@@ -1410,14 +1410,14 @@ Module Module1
                 curndx = ndx.Substring(curary, sp - curary)
 
                 If RHmode Or STmode Then
-                    ' phind is cut down to the part compared at the end of each loop. The
+                    ' lastparid is cut down to the part compared at the end of each loop. The
                     ' comparison is between strings, so it runs character by character, not
                     ' numerically.
-                    phind = phind.Substring(2, 4)
+                    lastparid = lastparid.Substring(2, 4)
                 Else
-                    curary = InStr(phind, "-")
-                    endar = InStr(curary, phind, ".")
-                    phind = phind.Substring(curary, endar - curary - 1)
+                    curary = InStr(lastparid, "-")
+                    endar = InStr(curary, lastparid, ".")
+                    lastparid = lastparid.Substring(curary, endar - curary - 1)
                 End If
             End If
 
@@ -1552,7 +1552,7 @@ Module Module1
                         endar = InStr(curary, paraid, ".")
                         paraid = paraid.Substring(curary, endar - curary - 1)
                     End If
-                    If paraid > phind Then Exit While
+                    If paraid > lastparid Then Exit While
                 End If
 
                 saved = sp
@@ -1574,12 +1574,12 @@ Module Module1
 
         ' Used for all searches and for notes
         Dim vpt As Integer   'Position of the chapter colon in a reference
-        Dim tnr As Integer   'position of reference in text
-        Dim scs As Integer
+        Dim refpos As Integer   'position of reference in text
+        Dim hitpos As Integer
         Dim tstr As String
-        Dim chky As String = ""
-        Dim chksup As Boolean = False
-        Dim dvphi As Integer
+        Dim term2 As String = ""
+        Dim samebook As Boolean = False
+        Dim buflen As Integer
         Dim prevpos As Integer
 
         If str = "" Then
@@ -1635,30 +1635,30 @@ Module Module1
             str = str.Replace(" ", "")
             str = str.Replace("]", "")
             ' With the result list open and a Bible book last shown (lastpt of three characters),
-            ' the same book is reused and chksup skips repainting highlights.
+            ' the same book is reused and samebook skips repainting highlights.
             If Form1.LV2.Visible And lastpt.Length = 3 Then 'Last ToolTip query
                 If lastpt.Substring(0, 3) <> str.Substring(0, 3) Then  'if book change
                     LoadKjv(str.Substring(0, 3))  'Load full book text with all paraids for search and highlight
                     lastpt = str.Substring(0, 3)
-                    chksup = False
+                    samebook = False
                 Else
-                    chksup = True
+                    samebook = True
                 End If
                 If RtfText = "" Then
                     LoadKjv(str.Substring(0, 3))
-                    chksup = False
+                    samebook = False
                 End If
             Else
                 LoadKjv(str.Substring(0, 3))
-                chksup = False
+                samebook = False
             End If
 
             ' The part after the book code is found case-insensitively, and fpt is set to the
             ' start of that line.
             tstr = str.Substring(3)
             RtfText = Form1.RTF1.Text
-            tnr = InStr(RtfText, tstr, vbTextCompare)
-            curpar = GetKjvParid(tnr, False)
+            refpos = InStr(RtfText, tstr, vbTextCompare)
+            curpar = GetKjvParid(refpos, False)
 
         Else  ' Sop and other modes
 
@@ -1667,29 +1667,29 @@ Module Module1
                 If LTmode Or MSmode Or RHmode Or STmode Then
                     Call LoadChunk(str)
                 ElseIf SopMode Then
-                    chksup = False
+                    samebook = False
                     pt = str.Substring(0, 3)
                     ' For codes starting with a digit or space, those with "S" second use three
                     ' characters and the rest use two.
                     If InStr(" 123456789", pt.Substring(0, 1)) > 0 Then
                         If pt.Substring(1, 1) = "S" Then
-                            If (lastpt = pt) Then chksup = True
+                            If (lastpt = pt) Then samebook = True
                         Else
                             pt = str.Substring(0, 2)
-                            If (lastpt.Substring(0, 2) = pt) Then chksup = True
+                            If (lastpt.Substring(0, 2) = pt) Then samebook = True
                         End If
-                        If chksup = False Or (chksup And RtfText = "") Then
+                        If samebook = False Or (samebook And RtfText = "") Then
                             'Search or bookmark from a different SoP book
                             Call LoadSop(pt)
                             lastpt = pt
-                            chksup = False
+                            samebook = False
                         End If
                     Else
                         ' Book code
                         pt = str.Substring(0, 2)
-                        chksup = True
+                        samebook = True
                         If lastpt.Substring(0, 2) <> pt Or RtfText = "" Then
-                            chksup = False
+                            samebook = False
                             Call LoadSop(pt)
                         End If
                     End If
@@ -1698,19 +1698,19 @@ Module Module1
 
             tstr = str
             'Remove spaces
-            chky = chky.Replace(" ", "")
+            term2 = term2.Replace(" ", "")
             If RtfText = "" Then
                 RtfText = Form1.RTF1.Text
             End If
-            tnr = InStr(RtfText, tstr, vbTextCompare)
+            refpos = InStr(RtfText, tstr, vbTextCompare)
             Allmode = False
-            curpar = GetSopParid(tnr - 12)
+            curpar = GetSopParid(refpos - 12)
         End If 'end Sop and other modes
 
         ' Highlights moves fpt, so the target position is kept in prevpos and restored after it.
         prevpos = fpt
         'load full text and set start of search para
-        If Not chksup Then
+        If Not samebook Then
             Call Highlights()
         End If
 
@@ -1723,36 +1723,36 @@ Module Module1
             ' Only the first occurrence of each term after the paragraph start is marked.
             If multi Then   'words seperated by comma
                 tstr = srch(0)
-                chky = srch(1)
+                term2 = srch(1)
 
-                scs = InStr(fpt + 1, RtfText, tstr, vbTextCompare)
-                If (scs > 0) Then
-                    Form1.RTF1.SelectionStart = scs - 1
+                hitpos = InStr(fpt + 1, RtfText, tstr, vbTextCompare)
+                If (hitpos > 0) Then
+                    Form1.RTF1.SelectionStart = hitpos - 1
                     Form1.RTF1.SelectionLength = tstr.Length
                     Form1.RTF1.SelectionBackColor = Color.Plum
                 End If
 
-                scs = InStr(fpt + 1, RtfText, chky, vbTextCompare)
-                If (scs > 0) Then
-                    Form1.RTF1.SelectionStart = scs - 1
-                    Form1.RTF1.SelectionLength = chky.Length
+                hitpos = InStr(fpt + 1, RtfText, term2, vbTextCompare)
+                If (hitpos > 0) Then
+                    Form1.RTF1.SelectionStart = hitpos - 1
+                    Form1.RTF1.SelectionLength = term2.Length
                     Form1.RTF1.SelectionBackColor = Color.Plum
                 End If
 
             Else
-                scs = InStr(fpt + 1, RtfText, HITsrch, vbTextCompare)
+                hitpos = InStr(fpt + 1, RtfText, HITsrch, vbTextCompare)
                 ' When the term does not occur after fpt, nothing is marked.
-                If scs = 0 Then
-                    dvphi = 5000
+                If hitpos = 0 Then
+                    buflen = 5000
                     If fpt + 5000 <= RtfText.Length Then
                         '5000 length search buffer
                         Exit Sub
                     End If
-                    dvphi = RtfText.Length - fpt
+                    buflen = RtfText.Length - fpt
                     Exit Sub  'Needs to be re-thought
                 End If
 
-                Form1.RTF1.SelectionStart = scs - 1   'plum selection box
+                Form1.RTF1.SelectionStart = hitpos - 1   'plum selection box
                 Form1.RTF1.SelectionLength = HITsrch.Length
                 Form1.RTF1.SelectionBackColor = Color.Plum
             End If
@@ -1780,19 +1780,19 @@ Module Module1
         Dim casestr As String = str.Substring(0, 2)
         'the selected LT or MS
 
-        Dim mda As Integer
+        Dim pos As Integer
         Dim itmp As Integer
         pt = casestr
         ' seek up to 20000 positions before the reference
 
-        If LTmode = True Then mda = InStr(LTtext, str)
+        If LTmode = True Then pos = InStr(LTtext, str)
 
-        If MSmode = True Then mda = InStr(MStext, str)
+        If MSmode = True Then pos = InStr(MStext, str)
 
-        If RHmode = True Then mda = InStr(RHtext, str)
-        If STmode = True Then mda = InStr(STtext, str)
-        If mda > 20000 Then
-            itmp = mda - 20000
+        If RHmode = True Then pos = InStr(RHtext, str)
+        If STmode = True Then pos = InStr(STtext, str)
+        If pos > 20000 Then
+            itmp = pos - 20000
         Else
             itmp = 5
         End If
@@ -1801,39 +1801,39 @@ Module Module1
         searching = True  'To acomodate paraid search with id lt tags
         curpar = GetSopParid(itmp) 'id of current or preceding line
         itmp = fpt
-        mda = cpt + 40000  'next 40000 characters
+        pos = cpt + 40000  'next 40000 characters
         If RHmode = True Or STmode = True Then
             If RHmode = True Then
-                If mda > RHtext.Length Then
+                If pos > RHtext.Length Then
                     cpt = RHtext.Length
                 Else
-                    GetSopParid(mda)
+                    GetSopParid(pos)
                 End If
                 RtfText = RHtext.Substring(itmp, cpt - itmp)
                 lastpt = "RH"
             Else
-                If mda > STtext.Length Then
+                If pos > STtext.Length Then
                     cpt = STtext.Length
                 Else
-                    GetSopParid(mda)
+                    GetSopParid(pos)
                 End If
                 RtfText = STtext.Substring(itmp, cpt - itmp)
                 lastpt = "ST"
             End If
         Else
             If LTmode = True Then
-                If mda > LTtext.Length Then
+                If pos > LTtext.Length Then
                     cpt = LTtext.Length
                 Else
-                    GetSopParid(mda)
+                    GetSopParid(pos)
                 End If
                 RtfText = LTtext.Substring(itmp, cpt - itmp)
                 lastpt = "LT"
             Else
-                If mda > MStext.Length Then
+                If pos > MStext.Length Then
                     cpt = MStext.Length
                 Else
-                    GetSopParid(mda)
+                    GetSopParid(pos)
                 End If
                 RtfText = MStext.Substring(itmp, cpt - itmp)
                 lastpt = "MS"
@@ -2163,33 +2163,33 @@ Module Module1
 
     Public Sub Interlinear(m As String)
         ' Builds the interlinear page for a chapter and shows it in the browser
-        Dim ScriptPath As String = ""
-        Dim itr As String
+        Dim lang As String = ""
+        Dim ln As String
         Dim fi As String = ""
         Dim fno As String = ""
         Dim bkcd As String = "" 'book code
         Dim fmt As String = ""
-        Dim wnr As Integer
+        Dim pos As Integer
 
         Form1.RTF6.Clear()
         grammar = False
 
         ' Bible reference is cut at the pipe delimeter
-        wnr = InStr(m, "|")
+        pos = InStr(m, "|")
         If (m = "") Then Exit Sub
 
         ' Text after "|" is dropped.
-        If wnr > 0 Then m = m.Substring(0, wnr - 1)
+        If pos > 0 Then m = m.Substring(0, pos - 1)
 
         Form1.Button77.Visible = True
         Form1.Button170.Visible = True
         bkcd = m.Substring(0, 3)
 
         If (InStr("Mat Mar Luk Joh Act Rom 1Co 2Co Gal Eph Php Col 1Th 2Th 1Ti 2Ti Tit Phm Heb Jam 1Pe 2Pe 1Jn 2Jn 3Jn Jud Rev", bkcd) > 0) Then
-            ScriptPath = "Greek"
+            lang = "Greek"
             Form1.Button170.Text = "GREEK"
         Else
-            ScriptPath = "Hebrew"
+            lang = "Hebrew"
             Form1.Button170.Text = "HEBREW"
         End If
 
@@ -2198,52 +2198,52 @@ Module Module1
             biblechap = "1:1"
         End If
 
-        wnr = InStr(m, " ")
-        Dim filespec As String
+        pos = InStr(m, " ")
+        Dim html As String
 
-        If (wnr = 0) Then
+        If (pos = 0) Then
             m &= " " & biblechap   ' Add current chapter/verse
         End If
 
         ' "Joh 3:16" becomes "Joh 3" and biblechap becomes "3"; Substring(4) expects a
         ' three-character code and one space.
-        wnr = InStr(m, ":")    'Remove verse
-        If (wnr > 1) Then
-            m = m.Substring(0, wnr - 1)   ' Remove verse from id
+        pos = InStr(m, ":")    'Remove verse
+        If (pos > 1) Then
+            m = m.Substring(0, pos - 1)   ' Remove verse from id
             biblechap = m.Substring(4)  'save ch to biblechap
         End If
 
         If (Hebrew) Then
-            filespec = "<style>span{display:inline-block;unicode-bidi:embed;} b{font-size:22px;} a{text-decoration:none}</style>"
+            html = "<style>span{display:inline-block;unicode-bidi:embed;} b{font-size:22px;} a{text-decoration:none}</style>"
         Else
-            filespec = "<style>span{display:inline-block;} b{font-size:22px;} a{text-decoration:none}</style>"
+            html = "<style>span{display:inline-block;} b{font-size:22px;} a{text-decoration:none}</style>"
         End If
         ' strn shows the clicked id in the "sn" div at the top of the page.
-        filespec = filespec & "<script>function strn(s){document.getElementById('sn').innerHTML=s;}</script>"
+        html = html & "<script>function strn(s){document.getElementById('sn').innerHTML=s;}</script>"
 
-        filespec = filespec & "<body><div id='sn' style='color:white;'>.</div><div id='scr' style='position:absolute; top:0px; overflow-y:scroll;"
-        filespec = filespec & "height:100%;width:100%;padding:0px;margin:0px;'>"
+        html = html & "<body><div id='sn' style='color:white;'>.</div><div id='scr' style='position:absolute; top:0px; overflow-y:scroll;"
+        html = html & "height:100%;width:100%;padding:0px;margin:0px;'>"
         '=======================================================================================================================
 
         Dim last As String
         ' Find chapter line in file
-        Dim strmf As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(System.Windows.Forms.Application.StartupPath & "\Linear.oat")
-        While (Not strmf.EndOfStream)
-            itr = strmf.ReadLine
-            If itr = "~" & m Or itr = "~ " & m Then Exit While
+        Dim reader As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(System.Windows.Forms.Application.StartupPath & "\Linear.oat")
+        While (Not reader.EndOfStream)
+            ln = reader.ReadLine
+            If ln = "~" & m Or ln = "~ " & m Then Exit While
         End While
 
-        If ScriptPath = "Hebrew" Then
+        If lang = "Hebrew" Then
             Form1.Label1.Text = "Interlinear Hebrew-English Text for " & m
 
-            While (Not strmf.EndOfStream)
-                itr = strmf.ReadLine()
+            While (Not reader.EndOfStream)
+                ln = reader.ReadLine()
                 ' "ZZ" ends the text and a blank line ends the chapter. ReadLine returns Nothing
                 ' at end of file, which VB compares as equal to "", so end of file also ends it.
-                If itr = "ZZ" Then Exit While
+                If ln = "ZZ" Then Exit While
 
-                If itr.Length > 3 Then
-                    last = itr.Substring(itr.Length - 1, 1)   ' Get last digit
+                If ln.Length > 3 Then
+                    last = ln.Substring(ln.Length - 1, 1)   ' Get last digit
                 Else
                     last = "x"
                 End If
@@ -2251,141 +2251,141 @@ Module Module1
                 ' A line ending in a digit starts a word record with an id; other lines are words
                 ' without one.
                 If InStr("1234567890", last) > 0 Then
-                    wnr = InStr(itr, " ")  'find end of ID keyword
-                    fmt = itr.Substring(wnr)
+                    pos = InStr(ln, " ")  'find end of ID keyword
+                    fmt = ln.Substring(pos)
                     If Hebrew Then
-                        filespec = filespec & "<div dir='rtl'><span>&nbsp;"
+                        html = html & "<div dir='rtl'><span>&nbsp;"
                     Else
-                        filespec = filespec & "<span><a href='#' onclick='strn(""" & itr.Substring(0, wnr - 1) & """)'>" & itr.Substring(0, wnr) & "</a><br>"
+                        html = html & "<span><a href='#' onclick='strn(""" & ln.Substring(0, pos - 1) & """)'>" & ln.Substring(0, pos) & "</a><br>"
                     End If
 
-                    itr = strmf.ReadLine()
+                    ln = reader.ReadLine()
                     If Hebrew Then
-                        itr = "<b><font style='color:blue'>" & fmt & " </font> " & itr
-                        filespec = filespec & itr
+                        ln = "<b><font style='color:blue'>" & fmt & " </font> " & ln
+                        html = html & ln
                     Else
-                        itr = "<b><font style='color:blue'>" & fmt & " </font> " & itr
-                        filespec = filespec & itr & "</b><br>"
+                        ln = "<b><font style='color:blue'>" & fmt & " </font> " & ln
+                        html = html & ln & "</b><br>"
                     End If
-                    itr = strmf.ReadLine()
+                    ln = reader.ReadLine()
 
                     If Hebrew Then
-                        fno = fno & itr & " "
+                        fno = fno & ln & " "
                     Else
-                        filespec = filespec & itr & "<br>"
+                        html = html & ln & "<br>"
                     End If
 
-                    itr = strmf.ReadLine()
+                    ln = reader.ReadLine()
 
-                    If itr = "" Then Exit While
+                    If ln = "" Then Exit While
                 Else
-                    If Not Hebrew Then filespec = filespec & "<span><a href='#' onclick='strn(""" & itr & """)'>" & itr & "</a><br>"
+                    If Not Hebrew Then html = html & "<span><a href='#' onclick='strn(""" & ln & """)'>" & ln & "</a><br>"
 
-                    itr = strmf.ReadLine()
+                    ln = reader.ReadLine()
                     If Hebrew Then
-                        filespec = filespec & "<b>" & itr & "</b> "
+                        html = html & "<b>" & ln & "</b> "
                     Else
-                        filespec = filespec & "<b>" & itr & "</b><br>"
+                        html = html & "<b>" & ln & "</b><br>"
                     End If
 
-                    itr = strmf.ReadLine()
+                    ln = reader.ReadLine()
 
                     If Hebrew Then
-                        filespec = filespec & itr & " "
+                        html = html & ln & " "
                     Else
-                        filespec = filespec & itr & "<br>"
+                        html = html & ln & "<br>"
                     End If
 
-                    itr = strmf.ReadLine()
+                    ln = reader.ReadLine()
 
-                    If (itr = "") Then
+                    If (ln = "") Then
                         If Hebrew Then
-                            filespec &= "- "
+                            html &= "- "
                         Else
-                            filespec &= "-"
+                            html &= "-"
                         End If
 
-                        itr = "- "
+                        ln = "- "
                     End If
                 End If
                 If Hebrew Then
-                    filespec &= "</span>&nbsp;&nbsp;"
+                    html &= "</span>&nbsp;&nbsp;"
                 Else
-                    itr = itr.Replace("   ", " ")
-                    itr = itr.Replace(" ", "&nbsp;")
-                    filespec = filespec & itr & "<br>&nbsp;</span>&nbsp;&nbsp;"
+                    ln = ln.Replace("   ", " ")
+                    ln = ln.Replace(" ", "&nbsp;")
+                    html = html & ln & "<br>&nbsp;</span>&nbsp;&nbsp;"
                 End If
-                itr = strmf.ReadLine()
+                ln = reader.ReadLine()
 
-                If (itr = "") Then Exit While
+                If (ln = "") Then Exit While
             End While
-            If Hebrew Then filespec &= "</div>"
+            If Hebrew Then html &= "</div>"
         Else  'GREEK
             Form1.Label1.Text = "Interlinear Greek-English Text For " & m
 
-            While (Not strmf.EndOfStream)
+            While (Not reader.EndOfStream)
 
-                itr = strmf.ReadLine                      'Greek
-                itr = itr.Replace("*", "")
+                ln = reader.ReadLine                      'Greek
+                ln = ln.Replace("*", "")
 
-                If (itr = "ZZ") Then Exit While
+                If (ln = "ZZ") Then Exit While
 
-                ' fi is the first token and itr the last. A last token equal to the first is
+                ' fi is the first token and ln the last. A last token equal to the first is
                 ' dropped so the link is not repeated.
-                If InStr(itr, " ") > 1 Then
-                    wnr = InStr(itr, " ")
-                    fi = itr.Substring(0, wnr - 1)
-                    itr = itr.TrimEnd()
-                    wnr = InStrRev(itr, " ")
-                    itr = itr.Substring(wnr)
-                    If (itr = fi) Then
-                        itr = ""
+                If InStr(ln, " ") > 1 Then
+                    pos = InStr(ln, " ")
+                    fi = ln.Substring(0, pos - 1)
+                    ln = ln.TrimEnd()
+                    pos = InStrRev(ln, " ")
+                    ln = ln.Substring(pos)
+                    If (ln = fi) Then
+                        ln = ""
                     End If
 
                     If Greek Then
-                        filespec = filespec & "<br><span>&nbsp;<b><font style='color:blue'>" & fi & "</font></b> &nbsp;</span>"
+                        html = html & "<br><span>&nbsp;<b><font style='color:blue'>" & fi & "</font></b> &nbsp;</span>"
                     Else
-                        filespec = filespec & "<span> &nbsp;<br> <b><font style='color:blue'>" & fi & "</font></b> &nbsp;<br> &nbsp;<br> &nbsp;</span>"
+                        html = html & "<span> &nbsp;<br> <b><font style='color:blue'>" & fi & "</font></b> &nbsp;<br> &nbsp;<br> &nbsp;</span>"
                     End If
 
                 End If
 
                 If Greek Then
-                    filespec = filespec & "<span>"
+                    html = html & "<span>"
                 Else
-                    If itr = "" Then
-                        filespec = filespec & "<span><br>"
+                    If ln = "" Then
+                        html = html & "<span><br>"
                     Else
-                        filespec = filespec & "<span><a href='#' onclick='strn(""" & itr & """)'>" & itr & "</a><br>"
+                        html = html & "<span><a href='#' onclick='strn(""" & ln & """)'>" & ln & "</a><br>"
                     End If
                 End If
 
                 ' Second line is English transliteration of Greek
-                itr = strmf.ReadLine
-                fi = strmf.ReadLine
+                ln = reader.ReadLine
+                fi = reader.ReadLine
 
                 If Greek Then
                     ' just get greek text plus greek script
-                    filespec = filespec & itr & "</span>&nbsp;&nbsp;"
-                    itr = strmf.ReadLine
+                    html = html & ln & "</span>&nbsp;&nbsp;"
+                    ln = reader.ReadLine
                 Else
-                    filespec = filespec & itr & "<br>"
-                    filespec = filespec & fi & "<br>"
-                    itr = strmf.ReadLine
-                    itr = itr.Replace(" ", "&nbsp;")
-                    filespec = filespec & itr & "<br>&nbsp;</span>&nbsp;&nbsp;"
+                    html = html & ln & "<br>"
+                    html = html & fi & "<br>"
+                    ln = reader.ReadLine
+                    ln = ln.Replace(" ", "&nbsp;")
+                    html = html & ln & "<br>&nbsp;</span>&nbsp;&nbsp;"
                 End If
 
             End While
         End If
-        strmf.Close()
+        reader.Close()
 
         ' A copy of the page is written to QuickLinear.txt, overwritten each time.
         Dim objWriter As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(System.Windows.Forms.Application.StartupPath & "\QuickLinear.txt", False)
-        itr = filespec & "</div></body>"
-        objWriter.WriteLine(itr)
+        ln = html & "</div></body>"
+        objWriter.WriteLine(ln)
         objWriter.Close()
-        Form1.Web.DocumentText = filespec & "</div></body>"
+        Form1.Web.DocumentText = html & "</div></body>"
 
         Form1.Web.Left = 0
         Form1.Web.Top = Form1.RTF1.Top 'Taller to avoid failure to fill space
