@@ -282,18 +282,16 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub LoadCombo()
-        Dim Adir As String
-        Dim Bdir As String
+        Dim dirname As String
         Dim pos As Integer
         ComboBox1.Items.Clear()
         Dim dts() As String = IO.Directory.GetDirectories(Application.StartupPath)
         For m As Integer = 0 To UBound(dts)
             pos = InStrRev(dts(m), IO.Path.DirectorySeparatorChar)
-            Adir = dts(m).Substring(pos)
-            Bdir = Adir
-            If Bdir = "image" Or Bdir = "app.publish" Or Bdir = "index" Or Bdir = "media" Then Continue For
+            dirname = dts(m).Substring(pos)
+            If dirname = "image" Or dirname = "app.publish" Or dirname = "index" Or dirname = "media" Then Continue For
 
-            ComboBox1.Items.Add(Bdir)
+            ComboBox1.Items.Add(dirname)
         Next m
     End Sub
     Protected Overrides Sub OnShown(ByVal e As EventArgs)
