@@ -5,77 +5,77 @@ Partial Public Class Form1
     Inherits Form
 
     Private Function Chapters(ByVal bb As String) As Integer
-        Dim ccc As Integer
+        Dim chaps As Integer
         Select Case bb
-            Case "Gen" : ccc = 50
-            Case "Exo" : ccc = 40
-            Case "Lev" : ccc = 27
-            Case "Num" : ccc = 36
-            Case "Deu" : ccc = 34
-            Case "Jos" : ccc = 24
-            Case "Jdg" : ccc = 21
-            Case "Rth" : ccc = 4
-            Case "1Sa" : ccc = 31
-            Case "2Sa" : ccc = 24
-            Case "1Ki" : ccc = 22
-            Case "2Ki" : ccc = 25
-            Case "1Ch" : ccc = 29
-            Case "2Ch" : ccc = 36
-            Case "Ezr" : ccc = 10
-            Case "Neh" : ccc = 13
-            Case "Est" : ccc = 10
-            Case "Job" : ccc = 42
-            Case "Psa" : ccc = 150
-            Case "Pro" : ccc = 31
-            Case "Ecc" : ccc = 12
-            Case "Sos" : ccc = 8
-            Case "Isa" : ccc = 66
-            Case "Jer" : ccc = 52
-            Case "Lam" : ccc = 5
-            Case "Eze" : ccc = 48
-            Case "Dan" : ccc = 12
-            Case "Hos" : ccc = 14
-            Case "Joe" : ccc = 3
-            Case "Amo" : ccc = 9
-            Case "Oba" : ccc = 1
-            Case "Jon" : ccc = 4
-            Case "Mic" : ccc = 7
-            Case "Nah" : ccc = 3
-            Case "Hab" : ccc = 3
-            Case "Zep" : ccc = 3
-            Case "Hag" : ccc = 2
-            Case "Zec" : ccc = 14
-            Case "Mal" : ccc = 4
-            Case "Mat" : ccc = 28
-            Case "Mar" : ccc = 16
-            Case "Luk" : ccc = 24
-            Case "Joh" : ccc = 21
-            Case "Act" : ccc = 28
-            Case "Rom" : ccc = 16
-            Case "1Co" : ccc = 16
-            Case "2Co" : ccc = 13
-            Case "Gal" : ccc = 6
-            Case "Eph" : ccc = 6
-            Case "Php" : ccc = 4
-            Case "Col" : ccc = 4
-            Case "1Th" : ccc = 5
-            Case "2Th" : ccc = 3
-            Case "1Ti" : ccc = 6
-            Case "2Ti" : ccc = 4
-            Case "Tit" : ccc = 3
-            Case "Phm" : ccc = 1
-            Case "Heb" : ccc = 13
-            Case "Jam" : ccc = 5
-            Case "1Pe" : ccc = 5
-            Case "2Pe" : ccc = 3
-            Case "1Jn" : ccc = 5
-            Case "2Jn" : ccc = 1
-            Case "3Jn" : ccc = 1
-            Case "Jud" : ccc = 1
-            Case "Rev" : ccc = 22
-            Case Else : ccc = 0
+            Case "Gen" : chaps = 50
+            Case "Exo" : chaps = 40
+            Case "Lev" : chaps = 27
+            Case "Num" : chaps = 36
+            Case "Deu" : chaps = 34
+            Case "Jos" : chaps = 24
+            Case "Jdg" : chaps = 21
+            Case "Rth" : chaps = 4
+            Case "1Sa" : chaps = 31
+            Case "2Sa" : chaps = 24
+            Case "1Ki" : chaps = 22
+            Case "2Ki" : chaps = 25
+            Case "1Ch" : chaps = 29
+            Case "2Ch" : chaps = 36
+            Case "Ezr" : chaps = 10
+            Case "Neh" : chaps = 13
+            Case "Est" : chaps = 10
+            Case "Job" : chaps = 42
+            Case "Psa" : chaps = 150
+            Case "Pro" : chaps = 31
+            Case "Ecc" : chaps = 12
+            Case "Sos" : chaps = 8
+            Case "Isa" : chaps = 66
+            Case "Jer" : chaps = 52
+            Case "Lam" : chaps = 5
+            Case "Eze" : chaps = 48
+            Case "Dan" : chaps = 12
+            Case "Hos" : chaps = 14
+            Case "Joe" : chaps = 3
+            Case "Amo" : chaps = 9
+            Case "Oba" : chaps = 1
+            Case "Jon" : chaps = 4
+            Case "Mic" : chaps = 7
+            Case "Nah" : chaps = 3
+            Case "Hab" : chaps = 3
+            Case "Zep" : chaps = 3
+            Case "Hag" : chaps = 2
+            Case "Zec" : chaps = 14
+            Case "Mal" : chaps = 4
+            Case "Mat" : chaps = 28
+            Case "Mar" : chaps = 16
+            Case "Luk" : chaps = 24
+            Case "Joh" : chaps = 21
+            Case "Act" : chaps = 28
+            Case "Rom" : chaps = 16
+            Case "1Co" : chaps = 16
+            Case "2Co" : chaps = 13
+            Case "Gal" : chaps = 6
+            Case "Eph" : chaps = 6
+            Case "Php" : chaps = 4
+            Case "Col" : chaps = 4
+            Case "1Th" : chaps = 5
+            Case "2Th" : chaps = 3
+            Case "1Ti" : chaps = 6
+            Case "2Ti" : chaps = 4
+            Case "Tit" : chaps = 3
+            Case "Phm" : chaps = 1
+            Case "Heb" : chaps = 13
+            Case "Jam" : chaps = 5
+            Case "1Pe" : chaps = 5
+            Case "2Pe" : chaps = 3
+            Case "1Jn" : chaps = 5
+            Case "2Jn" : chaps = 1
+            Case "3Jn" : chaps = 1
+            Case "Jud" : chaps = 1
+            Case "Rev" : chaps = 22
+            Case Else : chaps = 0
         End Select
-        Return ccc
+        Return chaps
 
     End Function
     Private Sub Button165_Click(sender As Object, e As EventArgs)
@@ -150,17 +150,17 @@ Partial Public Class Form1
         ' At these upper bounds the chapter is set back and the handler returns before
         ' Interlinear, so the view is not redrawn.
         If bbc = "Gen 41" Then
-            biblechap = CStr(40)
+            biblechap = "40"
             bbc = "Gen 40"
             Exit Sub
         End If
         If bbc = "Isa 67" Then
-            biblechap = CStr(66)
+            biblechap = "66"
             bbc = "Isa 66"
             Exit Sub
         End If
         If bbc = "Dan 13" Then
-            biblechap = CStr(12)
+            biblechap = "12"
             bbc = "Dan 12"
             Exit Sub
         End If
@@ -198,12 +198,12 @@ Partial Public Class Form1
             bbc = "1Co 1"
         End If
         If bbc = "1Co 17" Then
-            biblechap = CStr(16)
+            biblechap = "16"
             bbc = "1Co 16"
             Exit Sub
         End If
         If bbc = "Rev 23" Then
-            biblechap = CStr(22)
+            biblechap = "22"
             bbc = "Rev 22"
             Exit Sub
         End If
@@ -302,11 +302,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button171_Click(sender As Object, e As EventArgs) Handles Button171.Click
-        Dim apx As String = Application.StartupPath + "\" + (ComboBox1.Text)
+        Dim newdir As String = Application.StartupPath + "\" + ComboBox1.Text
         Try
             ' New index copies always start from the startup folder's "index" folder. Copying
             ' fails if the target already exists.
-            My.Computer.FileSystem.CopyDirectory((Application.StartupPath + "\index"), apx)
+            My.Computer.FileSystem.CopyDirectory(Application.StartupPath + "\index", newdir)
             indexPath = ComboBox1.Text
         Catch
             MsgBox("Directory not created. May already exist or original index folder not found.")
@@ -374,9 +374,9 @@ Partial Public Class Form1
                 ShowHit()
             Else
                 ' KJS.oat is read again on every click, using the system default ANSI code page.
-                Dim exek As StreamReader = New StreamReader(Application.StartupPath + "\KJS.oat", System.Text.Encoding.Default)
-                StrongText = exek.ReadToEnd
-                exek.Close()
+                Dim reader As StreamReader = New StreamReader(Application.StartupPath + "\KJS.oat", System.Text.Encoding.Default)
+                StrongText = reader.ReadToEnd
+                reader.Close()
                 LoadKjv(biblebook)
             End If
 
@@ -386,14 +386,14 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button77_Click(sender As Object, e As EventArgs) Handles Button77.Click
-        Dim grm As String = ""
+        Dim html As String = ""
         If Button170.Text = "GREEK" Then
             If Button77.BackColor = Color.White Then
                 Dim reader As StreamReader = My.Computer.FileSystem.OpenTextFileReader(Application.StartupPath & "\Greek.htm")
                 While (reader.EndOfStream <> True)
                     ' Lines are joined with no separator, so text split across a line break runs
                     ' together.
-                    grm += reader.ReadLine
+                    html += reader.ReadLine
                 End While
                 reader.Close()
                 Button77.BackColor = Color.Yellow
@@ -403,13 +403,13 @@ Partial Public Class Form1
                 Interlinear(biblebook + " " + biblechap)
                 Exit Sub
             End If
-            Web.DocumentText = grm
+            Web.DocumentText = html
             Web.Left = 0
             Web.Top = RTF1.Top
             ' Leaves 66 pixels on the right; for example, a 1000-pixel client area gives a
             ' 934-pixel browser.
-            Web.Width = (Me.ClientRectangle.Width) - 66
-            Web.Height = (Me.ClientRectangle.Height)
+            Web.Width = Me.ClientRectangle.Width - 66
+            Web.Height = Me.ClientRectangle.Height
             Web.Visible = True
             Web.BringToFront()
 

@@ -788,21 +788,21 @@ Partial Public Class Form1
             Dim iv As Integer = RTF4.GetFirstCharIndexOfCurrentLine()
             ' KeyUp fires after the caret has already moved, so the caret's line is the one to open.
             line = RTF4.Lines(RTF4.GetLineFromCharIndex(RTF4.SelectionStart))
-            Dim e3 As Integer = InStr(line, "]")
-            ' InStr is 1-based, so a length of e3 keeps everything up to and including the "]". If
-            ' there is no "]", e3 is 0 and the line becomes empty.
-            line = line.Substring(0, e3)
+            Dim endpos As Integer = InStr(line, "]")
+            ' InStr is 1-based, so a length of endpos keeps everything up to and including the "]". If
+            ' there is no "]", endpos is 0 and the line becomes empty.
+            line = line.Substring(0, endpos)
         End If
         If e.KeyCode = Keys.Up Then
             Dim iv As Integer = RTF4.GetFirstCharIndexOfCurrentLine()
             ' On the first line, the word above the references, the next line is read instead.
             line = RTF4.Lines(RTF4.GetLineFromCharIndex(RTF4.SelectionStart) + If(iv = 0, 1, 0))
-            Dim e3 As Integer = InStr(line, "]")
-            line = line.Substring(0, e3)
+            Dim endpos As Integer = InStr(line, "]")
+            line = line.Substring(0, endpos)
             ' On the first line, Up only reselects the next line's reference and returns without
             ' calling FindRef.
             If iv = 0 Then
-                RTF4.Select(RTF4.GetFirstCharIndexFromLine((RTF4.GetLineFromCharIndex(iv) + 1)), e3)
+                RTF4.Select(RTF4.GetFirstCharIndexFromLine((RTF4.GetLineFromCharIndex(iv) + 1)), endpos)
                 RTF4.ScrollToCaret()
                 Return
             End If
@@ -813,14 +813,14 @@ Partial Public Class Form1
     Private Sub ShowBM()
         If RTF4.Text <> "" Then
             Dim line As String = RTF4.Lines(RTF4.GetLineFromCharIndex(RTF4.SelectionStart))
-            Dim e3, iv As Integer
+            Dim endpos, iv As Integer
             ' A blank line, such as the one after the last bookmark, selects the reference on the
             ' line above and returns without loading anything.
             If line = "" Then
                 line = RTF4.Lines((RTF4.GetLineFromCharIndex(RTF4.SelectionStart) - 1))
-                e3 = InStr(line, "]")
+                endpos = InStr(line, "]")
                 iv = RTF4.GetFirstCharIndexOfCurrentLine()
-                RTF4.Select(RTF4.GetFirstCharIndexFromLine((RTF4.GetLineFromCharIndex(iv) - 1)), e3)
+                RTF4.Select(RTF4.GetFirstCharIndexFromLine((RTF4.GetLineFromCharIndex(iv) - 1)), endpos)
                 RTF4.ScrollToCaret()
                 Return
             End If
@@ -843,26 +843,26 @@ Partial Public Class Form1
             Panel1.Visible = False
             RTF4.Focus()
             RTF1.Visible = True
-            e3 = InStr(line, "]")
-            ' Every bookmark line needs a "]". e3 - 1 keeps only the text before it, so "Gen
-            ' 1:1]..." becomes "Gen 1:1". Without a "]", e3 is 0 and Substring throws.
-            line = line.Substring(0, e3 - 1)
+            endpos = InStr(line, "]")
+            ' Every bookmark line needs a "]". endpos - 1 keeps only the text before it, so "Gen
+            ' 1:1]..." becomes "Gen 1:1". Without a "]", endpos is 0 and Substring throws.
+            line = line.Substring(0, endpos - 1)
             Dim results As String = RTF1.Text
             ' A colon marks a KJV chapter:verse reference. Anything without one is treated as a
             ' SOP title.
             If InStr(line, ":") > 0 Then
-                GetKjvParid(e3, False)
+                GetKjvParid(endpos, False)
             Else
                 ' The first two characters are taken as the SOP book code.
                 Dim bb As String = line.Substring(0, 2)
                 If bb = "Lt" Then
-                    e3 = InStr(LTtext, line)
+                    endpos = InStr(LTtext, line)
                 End If
                 If bb = "Ms" Then
-                    e3 = InStr(MStext, line)
+                    endpos = InStr(MStext, line)
                 End If
-                If bb <> "Lt" And bb <> "Ms" Then e3 = InStr(results, line, CompareMethod.Binary)
-                GetSopParid(e3)
+                If bb <> "Lt" And bb <> "Ms" Then endpos = InStr(results, line, CompareMethod.Binary)
+                GetSopParid(endpos)
             End If
             ' fpt is read only after the Parid call above has run.
             RTF1.SelectionStart = fpt

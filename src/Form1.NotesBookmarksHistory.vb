@@ -187,7 +187,7 @@ Partial Public Class Form1
     Private Sub RTF3_DoubleClick(sender As Object, e As EventArgs) Handles RTF3.DoubleClick
         Dim p, i As Integer
         Dim str As String
-        Dim ltc As String
+        Dim title As String
         i = 0
         p = RTF3.SelectionStart
         RTF3.GetLineFromCharIndex(p)
@@ -198,10 +198,10 @@ Partial Public Class Form1
             ' are compared case-sensitively.
             If str.Substring(0, 3) = "Img" Then
                 p = InStr(str, " ")
-                ltc = str.Substring(p)
+                title = str.Substring(p)
                 str = str.Substring(3, p - 3)
                 str = str.Trim()
-                ShowImg(str, ltc)
+                ShowImg(str, title)
                 Button166.Text = "Return"
                 Button166.Refresh()
                 Label13.Visible = False

@@ -68,7 +68,7 @@ Partial Public Class Form1
         End If
         ns = InStrRev(StrongEntry, " ", , CompareMethod.Text)
         StrongEntry = StrongEntry.Substring(0, ns)
-        Dim sx As String = ""
+        Dim line As String = ""
         Dim st, ld, lst As Integer
         Dim a(2) As String
         ts = ts.TrimEnd
@@ -76,9 +76,9 @@ Partial Public Class Form1
         Dim reader As New System.IO.StreamReader(Application.StartupPath & "\KJS.oat")
         If pt = "Mat" Then
             While Not reader.EndOfStream
-                sx = reader.ReadLine
-                If sx <> "" Then
-                    If InStr(sx.Substring(0, 5), "Mal 4", CompareMethod.Text) Then
+                line = reader.ReadLine
+                If line <> "" Then
+                    If InStr(line.Substring(0, 5), "Mal 4", CompareMethod.Text) Then
                         Exit While
                     End If
                 End If
@@ -92,24 +92,24 @@ Partial Public Class Form1
         LV1.HeaderStyle = ColumnHeaderStyle.Clickable
 
         While Not reader.EndOfStream
-            sx = reader.ReadLine
-            If sx <> "" Then
-                If InStr(sx.Substring(0, 3), nd, CompareMethod.Text) Then
+            line = reader.ReadLine
+            If line <> "" Then
+                If InStr(line.Substring(0, 3), nd, CompareMethod.Text) Then
                     Exit While
                 End If
-                st = InStr(sx, ts, CompareMethod.Text)
+                st = InStr(line, ts, CompareMethod.Text)
                 If st > 0 Then
-                    ld = InStrRev(sx, ")", st)
+                    ld = InStrRev(line, ")", st)
                     While st - ld < 3
-                        st = InStrRev(sx, "(", ld) + 1
-                        ld = InStrRev(sx, ")", st)
+                        st = InStrRev(line, "(", ld) + 1
+                        ld = InStrRev(line, ")", st)
                         If ld = 0 Then Exit While
                     End While
 
-                    If sx.Substring(ld, st - ld - 2).Trim = "" Then
-                        s1 = sx.Substring(ld, st - ld)
+                    If line.Substring(ld, st - ld - 2).Trim = "" Then
+                        s1 = line.Substring(ld, st - ld)
                     End If
-                    sw = sx.Substring(ld, st - ld - 1).Trim
+                    sw = line.Substring(ld, st - ld - 1).Trim
                     sw = sw.Replace(",", "")
                     sw = sw.Replace(";", "")
                     sw = sw.Replace("?", "")
@@ -119,9 +119,9 @@ Partial Public Class Form1
                     If ld > 0 Then
                         sw = sw.Substring(ld)
                     End If
-                    ns = InStr(sx, "|", CompareMethod.Text)
+                    ns = InStr(line, "|", CompareMethod.Text)
 
-                    a(0) = sx.Substring(0, ns).TrimStart
+                    a(0) = line.Substring(0, ns).TrimStart
                     a(1) = sw.TrimStart
                     LV1.Items.Add(New ListViewItem(New String(1) {a(0), a(1)}))
                     lst += 1
@@ -137,19 +137,19 @@ Partial Public Class Form1
             Dim reader1 As New System.IO.StreamReader(Application.StartupPath & "\KJV.oat")
             If pt = "Mat" Then
                 While Not reader1.EndOfStream
-                    sx = reader1.ReadLine
-                    If sx <> "" Then
-                        If InStr(sx.Substring(0, 5), "Mal 4", CompareMethod.Text) Then
+                    line = reader1.ReadLine
+                    If line <> "" Then
+                        If InStr(line.Substring(0, 5), "Mal 4", CompareMethod.Text) Then
                             Exit While
                         End If
                     End If
                 End While
             End If
             Do Until reader1.EndOfStream
-                sx = reader1.ReadLine
+                line = reader1.ReadLine
                 lst += 1
-                If sx <> "" Then
-                    If InStr(sx, sw, CompareMethod.Text) Then
+                If line <> "" Then
+                    If InStr(line, sw, CompareMethod.Text) Then
                         Exit Do
                     End If
                 End If
@@ -163,9 +163,9 @@ Partial Public Class Form1
             Label1.Visible = True
             Label13.Text = LV1.Items.Count & " Found"
             Label13.Refresh()
-            lst = InStr(sx, "|", CompareMethod.Text)
+            lst = InStr(line, "|", CompareMethod.Text)
             Web.Visible = False
-            Call GetStrongContext(sx.Substring(0, lst - 1))
+            Call GetStrongContext(line.Substring(0, lst - 1))
             LV1.Visible = True
             Button173.BackColor = Color.BlanchedAlmond
             Button170.Visible = False
@@ -250,19 +250,19 @@ Partial Public Class Form1
         fn = InStr(st, ":")
         ch = st.Substring(0, fn) & "1"
         fn = InStr(ln, ch)
-        Dim stx As Integer = InStr(ln, st)
-        If stx = 0 Then MsgBox("not found")
+        Dim versepos As Integer = InStr(ln, st)
+        If versepos = 0 Then MsgBox("not found")
         RTF1.Text = ln.Substring(fn - 1)
 
-        stx = RTF1.Find(st)
+        versepos = RTF1.Find(st)
         RTF1.SelectAll()
         RTF1.SelectionBackColor = Color.White
         st = LV1.SelectedItems(0).SubItems.Item(1).Text
-        fn = RTF1.Find(st, stx, RichTextBoxFinds.None)
+        fn = RTF1.Find(st, versepos, RichTextBoxFinds.None)
         ' A word that is not found leaves nothing marked.
         If fn > 0 Then RTF1.Select(fn, st.Length) Else RTF1.SelectionLength = 0
         RTF1.SelectionBackColor = Color.Plum
-        RTF1.Select(stx, 0)
+        RTF1.Select(versepos, 0)
         RTF1.ScrollToCaret()
     End Sub
 
@@ -323,28 +323,28 @@ Partial Public Class Form1
     End Sub
     Sub AddTag(Tag As String)
         Dim cnt As Integer = Tag.Length
-        Dim a1, b1 As String
-        Dim c1 As Integer
-        c1 = RTF3.SelectionStart
-        a1 = RTF3.Text.Substring(0, RTF3.SelectionStart)
-        b1 = RTF3.Text.Substring(RTF3.SelectionStart)
-        RTF3.Text = a1 & Tag & b1
+        Dim before, after As String
+        Dim caret As Integer
+        caret = RTF3.SelectionStart
+        before = RTF3.Text.Substring(0, RTF3.SelectionStart)
+        after = RTF3.Text.Substring(RTF3.SelectionStart)
+        RTF3.Text = before & Tag & after
         Call RedTags(RTF3)
-        RTF3.Select(c1 + cnt, 0)
+        RTF3.Select(caret + cnt, 0)
         RTF3.Focus()
 
     End Sub
     Sub RedTags(RTF As RichTextBox)
 
-        Dim a1 As String
+        Dim txt As String
         Dim i, j, k As Integer
-        a1 = RTF.Text
+        txt = RTF.Text
         i = 1 : j = 1 : k = 1
 
         Do Until (i = 0 And j = 0) And k = 0
-            If i > 0 Then i = InStr(i, a1, "CF")
-            If k > 0 Then k = InStr(k, a1, "PM")
-            If j > 0 Then j = InStr(j, a1, "IMG")
+            If i > 0 Then i = InStr(i, txt, "CF")
+            If k > 0 Then k = InStr(k, txt, "PM")
+            If j > 0 Then j = InStr(j, txt, "IMG")
             If i = 0 And k = 0 And j = 0 Then Exit Do
             If i > 0 Then
                 RTF3.Select(i - 1, 2)
@@ -396,10 +396,10 @@ Partial Public Class Form1
 
         If LinkLabel1.Text = "Index" Then
             Dim readi As New StreamReader(Application.StartupPath & "\Test\kj.oat")
-            Dim xx As String
-            xx = readi.ReadToEnd
+            Dim ndx As String
+            ndx = readi.ReadToEnd
             readi.Close()
-            n = InStr(xx, vbLf & "Gen 1:2]")
+            n = InStr(ndx, vbLf & "Gen 1:2]")
             If n = 0 Then
                 Using client As WebClient = New WebClient()
                     Try
@@ -421,16 +421,16 @@ Partial Public Class Form1
                 lt = reader1.ReadLine
                 Label13.Visible = True
                 While Not reader.EndOfStream
-                    xx = reader.ReadLine
-                    n = InStr(xx, "]")
-                    ts = xx.Substring(0, n)
+                    ndx = reader.ReadLine
+                    n = InStr(ndx, "]")
+                    ts = ndx.Substring(0, n)
                     ts = ts.Replace(" ", "")
                     If ts.ToUpper <> lt.ToUpper Then
                         ts = ts.Substring(0, 3).ToUpper
                     End If
-                    If xx.Substring(0, 2) <> "ZZ" And lt.Substring(0, 2) <> "ZZ" Then
-                        If n < xx.Length Then
-                            sw = sw & lt & xx.Substring(n + 1) & vbCrLf
+                    If ndx.Substring(0, 2) <> "ZZ" And lt.Substring(0, 2) <> "ZZ" Then
+                        If n < ndx.Length Then
+                            sw = sw & lt & ndx.Substring(n + 1) & vbCrLf
                         Else
                             sw = sw & lt & vbCrLf
                         End If
@@ -464,8 +464,8 @@ Partial Public Class Form1
             Dim Ctag As String = ""
             Dim m As Integer
             Dim lp, lb, lo, c, g As Integer
-            Dim m11 As String = ""
-            Dim gp As Integer
+            Dim nexttag As String = ""
+            Dim nextlen As Integer
 
             If Not File.Exists(Application.StartupPath & "\index\KJ2.oat") Then
                 File.Copy(Application.StartupPath & "\index\KJ.oat", Application.StartupPath & "\index\KJ2.oat")
@@ -504,8 +504,8 @@ Partial Public Class Form1
                         IXTags(n) = st.Length - 3
                         Tags(n) = readi.ReadLine
                         If InStr(Tags(n), "1]") Then
-                            m11 = Tags(n)
-                            gp = IXTags(n)
+                            nexttag = Tags(n)
+                            nextlen = IXTags(n)
                             Tags(n) = ""
                             Exit Do
                         End If
@@ -552,7 +552,7 @@ Partial Public Class Form1
                     sw = sw & Tags(n) & vbCrLf
                     n += 1
                 End While
-                ts = m11
+                ts = nexttag
                 lo = InStr(ts, ",0,")
                 Do While lo > 0
                     lp = InStrRev(ts, ";", lo)
@@ -565,12 +565,12 @@ Partial Public Class Form1
                     lo = InStr(ts, ",0,")
                 Loop
                 Tags(0) = ""
-                IXTags(0) = gp
+                IXTags(0) = nextlen
 
             End While
             readi.Close()
             readt.Close()
-            Do Until 1 <> 1
+            Do
                 Try
                     writer = My.Computer.FileSystem.OpenTextFileWriter(indexPath & "\KJ.oat", False)
                 Catch ex As Exception

@@ -210,15 +210,15 @@ Partial Public Class Form1
     Private Sub SaveNote()
         Dim st, en As Integer
         Dim temp As String
-        Dim zz As String
+        Dim txt As String
         Dim hdr As String = ""
         Dim n As String = ""
         Dim k As String = ""
         Dim f, h, t As String
         Dim id As String
         temp = curpar
-        zz = RTF1.Text
-        If zz <> "" Then
+        txt = RTF1.Text
+        If txt <> "" Then
 
             If KjvMode Then
                 k = biblebook
@@ -323,11 +323,11 @@ Partial Public Class Form1
                         ' The markers are shown at \fs4 so they are nearly hidden, and the text
                         ' that follows returns to \fs24.
                         If blend Then
-                            zz = t.Replace("<R>", "\par" & vbCrLf)
-                            zz = zz.Replace("<", "\fs4<")
-                            zz = zz.Replace(">", "> \fs24")
+                            txt = t.Replace("<R>", "\par" & vbCrLf)
+                            txt = txt.Replace("<", "\fs4<")
+                            txt = txt.Replace(">", "> \fs24")
 
-                            RTF3.Rtf = Header & zz
+                            RTF3.Rtf = Header & txt
                             RTF3.Refresh()
                         End If
                     End If
@@ -366,19 +366,19 @@ Partial Public Class Form1
                 Label13.Refresh()
 
                 Highlights()
-                zz = RTF1.Text
+                txt = RTF1.Text
 
                 ' The KJV display shows "|" where the key has "]", so the key is converted before
                 ' searching the text to scroll back.
                 If KjvMode Then temp = temp.Replace("]", "|")
 
-                st = InStr(zz, temp)
+                st = InStr(txt, temp)
 
                 RTF1.SelectionStart = st
                 If SopMode Then
 
                     ' Moves the caret back to the four-space indent that starts the paragraph.
-                    RTF1.SelectionStart = InStrRev(zz, "    ", RTF1.SelectionStart)
+                    RTF1.SelectionStart = InStrRev(txt, "    ", RTF1.SelectionStart)
                 End If
 
                 RTF1.ScrollToCaret()

@@ -29,7 +29,7 @@ Partial Public Class Form1
             Dim ln As String = sr.ReadLine
             Dim ref As String
             Dim rf As String
-            Dim guts As String
+            Dim verse As String
             While ln IsNot Nothing
                 If ln = "ZZ" Then
                     startpara = startpara & ln & Chr(13)
@@ -40,8 +40,8 @@ Partial Public Class Form1
                     ' InStr is 1-based, so this substring keeps the bar itself. The next line then
                     ' drops it from the end of rf.
                     rf = ln.Substring(0, pp)
-                    guts = ln.Substring(pp + 1)
-                    ref = guts & " |" & rf.Substring(0, Len(rf) - 1)
+                    verse = ln.Substring(pp + 1)
+                    ref = verse & " |" & rf.Substring(0, Len(rf) - 1)
                     startpara = startpara & ref & Chr(13)
                 ElseIf ln <> "ZZ" Then
                     startpara = startpara & ln & Chr(13)
