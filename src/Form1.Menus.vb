@@ -857,11 +857,11 @@ Partial Public Class Form1
                 Dim bb As String = line.Substring(0, 2)
                 If bb = "Lt" Then
                     endpos = InStr(LTtext, line)
-                End If
-                If bb = "Ms" Then
+                ElseIf bb = "Ms" Then
                     endpos = InStr(MStext, line)
+                Else
+                    endpos = InStr(results, line, CompareMethod.Binary)
                 End If
-                If bb <> "Lt" And bb <> "Ms" Then endpos = InStr(results, line, CompareMethod.Binary)
                 GetSopParid(endpos)
             End If
             ' fpt is read only after the Parid call above has run.

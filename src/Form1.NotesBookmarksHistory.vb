@@ -170,8 +170,9 @@ Partial Public Class Form1
                     ' there is neither. For "PM12 x", s1 = 2 and s2 = 5, so the slice is "12 " and
                     ' Trim leaves "12".
                     s2 = InStr(s1, str, " ")
-                    If s2 = 0 Or (InStr(s1, str, vbLf) > 0 And InStr(s1, str, vbLf) < s2) Then
-                        s2 = InStr(s1, str, vbLf)
+                    Dim lf As Integer = InStr(s1, str, vbLf)
+                    If s2 = 0 Or (lf > 0 And lf < s2) Then
+                        s2 = lf
                         If s2 = 0 Then
                             s2 = str.Length
                         End If
@@ -219,7 +220,8 @@ Partial Public Class Form1
             '       ** PLAY MP3
             If str.Substring(0, 2) = "PM" Then
                 p = InStr(str, " ")
-                If InStr(str, vbLf) > 0 And (InStr(str, vbLf) < p Or p = 0) Then p = InStr(str, vbLf)
+                Dim lf As Integer = InStr(str, vbLf)
+                If lf > 0 And (lf < p Or p = 0) Then p = lf
                 If p = 0 Then
                     str = str.Substring(2)
                 Else
